@@ -125,6 +125,20 @@ Namespace dsTransCalcTableAdapters
             Return UpdateTable(dataTable, "tblTransactions")
         End Function
 
+        ''' <summary>
+        ''' All of a profile's punches, in time order.
+        ''' </summary>
+        Public Function FillByProfileIdx(ByVal dataTable As dsTransCalc.tblTransactionsDataTable, ByVal ptrProfile As Double) As Integer
+            Return FillBy(dataTable, "SELECT * FROM tblTransactions WHERE ptrProfile = ? ORDER BY CalcAsTransDate, idxTransaction", ptrProfile)
+        End Function
+
+        ''' <summary>
+        ''' Removes the entries of one type that the calculation inserted for a profile.
+        ''' </summary>
+        Public Function DeleteInsertedByProfileIdx(ByVal ptrProfile As Double, ByVal TransType As Integer) As Integer
+            Return NonQuery("DELETE FROM tblTransactions WHERE ptrProfile = ? AND Inserted = ? AND TransType = ?", ptrProfile, True, TransType)
+        End Function
+
     End Class
 
     Public Class tblProfileTableAdapter
@@ -142,6 +156,19 @@ Namespace dsTransCalcTableAdapters
 
         Public Function GetIdxByUserID(ByVal UserID As Integer) As Object
             Return ScalarQuery("SELECT idxProfile FROM tblProfile WHERE UserID = ?", UserID)
+        End Function
+
+        ''' <summary>
+        ''' The profile joined with its shift and its company: what the time calculation reads.
+        ''' </summary>
+        Public Function GetCalcRowByIdx(ByVal idxProfile As Double) As DataRow
+            Dim dataTable As New DataTable("tblProfile")
+            FillBy(dataTable, "SELECT * FROM tblProfile INNER JOIN tblShift ON tblShift.idxShift = tblProfile.ptrShift INNER JOIN tblCompany ON tblCompany.idxCompany = tblProfile.ptrCompany WHERE tblProfile.idxProfile = ?", idxProfile)
+            Return dataTable.Rows(0)
+        End Function
+
+        Public Function SetExceptionByIdx(ByVal Exception As Boolean, ByVal idxProfile As Double) As Integer
+            Return NonQuery("UPDATE tblProfile SET Exception = ? WHERE idxProfile = ?", Exception, idxProfile)
         End Function
 
         Public Function SetiButtonByIdx(ByVal iButtonCS As String, ByVal iButton As String, ByVal iButtonFamily As String, ByVal iButtonColor As String, ByVal idxProfile As Double) As Integer

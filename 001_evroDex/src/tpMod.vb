@@ -204,13 +204,13 @@ Partial Module tpMod
                     Select Case CalcAsTransType
                         Case tpBririniaMod.TPStatus.ClockIn
                             ' Once TodayTotal is Exception it stays Exception until the next
-                            ' day starts. A Blank clock-in total also marks the day as
-                            ' Exception.
+                            ' day starts. A paired clock-in has a Blank total and adds nothing;
+                            ' an unpaired one (Exception) marks the day as Exception.
                             If rowClData.Item("TransTotal") <> TPTotalContants.Exception _
                             And rowClData.Item("TransTotal") <> TPTotalContants.Blank _
                             And (TodayTotal <> TPTotalContants.Exception) Then
                                 TodayTotal += rowClData.Item("TransTotal")
-                            Else
+                            ElseIf rowClData.Item("TransTotal") = TPTotalContants.Exception Then
                                 TodayTotal = TPTotalContants.Exception
                             End If
                     End Select

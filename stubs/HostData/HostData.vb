@@ -60,7 +60,7 @@ Public Module HostData
         End Using
     End Sub
 
-    Private Sub Run(ByVal file As String, ByVal sql As String, ByVal ParamArray values() As Object)
+    Public Sub Run(ByVal file As String, ByVal sql As String, ByVal ParamArray values() As Object)
         Using connection As New SqliteConnection("Data Source=" & file), command As New SqliteCommand(sql, connection)
             For Each value As Object In values
                 command.Parameters.Add(New SqliteParameter() With {.Value = value})

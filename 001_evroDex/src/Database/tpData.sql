@@ -51,7 +51,9 @@ CREATE TABLE tblCompany (
   [Rate37thDayEnable] YESNO NOT NULL DEFAULT 0, [Rate37thDayHours] INT NOT NULL DEFAULT 0,
   [IncludeVacation] YESNO NOT NULL DEFAULT 0, [IncludeSick] YESNO NOT NULL DEFAULT 0,
   [IncludePTO] YESNO NOT NULL DEFAULT 0, [IncludeJury] YESNO NOT NULL DEFAULT 0,
-  [IncludeBereavement] YESNO NOT NULL DEFAULT 0, [IncludeHoliday] YESNO NOT NULL DEFAULT 0
+  [IncludeBereavement] YESNO NOT NULL DEFAULT 0, [IncludeHoliday] YESNO NOT NULL DEFAULT 0,
+  [HolidayOTEnable] YESNO NOT NULL DEFAULT 0, [SaturdayOTEnable] YESNO NOT NULL DEFAULT 0,
+  [SundayOTEnable] YESNO NOT NULL DEFAULT 0
 );
 
 -- A shift: the weekly schedule, lunches, breaks and the automatic lunch.
@@ -68,7 +70,15 @@ CREATE TABLE tblShift (
   [BreakTime] INT NOT NULL DEFAULT 0, [EnableIgnore] YESNO NOT NULL DEFAULT 0,
   [ExcessTime] INT NOT NULL DEFAULT 0, [EnableExcess] YESNO NOT NULL DEFAULT 0,
   [AutoLunch] YESNO NOT NULL DEFAULT 0, [AutoLunchTime] INT NOT NULL DEFAULT 0,
-  [SnapToMinutes] INT NOT NULL DEFAULT 0
+  [SnapToMinutes] INT NOT NULL DEFAULT 0,
+  -- Enterprise: the holiday window(s) and the day-part window of each pay column.
+  [Start1Hol] DATETIME, [End1Hol] DATETIME, [Enable2Hol] YESNO NOT NULL DEFAULT 0, [Start2Hol] DATETIME, [End2Hol] DATETIME,
+  [DayPartOT1Enable] YESNO NOT NULL DEFAULT 0, [DayPartOT1Start] DATETIME, [DayPartOT1End] DATETIME,
+  [DayPartOT2Enable] YESNO NOT NULL DEFAULT 0, [DayPartOT2Start] DATETIME, [DayPartOT2End] DATETIME,
+  [DayPartOT3Enable] YESNO NOT NULL DEFAULT 0, [DayPartOT3Start] DATETIME, [DayPartOT3End] DATETIME,
+  [DayPartPR4Enable] YESNO NOT NULL DEFAULT 0, [DayPartPR4Start] DATETIME, [DayPartPR4End] DATETIME,
+  [DayPartPR5Enable] YESNO NOT NULL DEFAULT 0, [DayPartPR5Start] DATETIME, [DayPartPR5End] DATETIME,
+  [DayPartPR6Enable] YESNO NOT NULL DEFAULT 0, [DayPartPR6Start] DATETIME, [DayPartPR6End] DATETIME
 );
 
 -- A holiday set: its dates as yyyy-MM-dd, separated by semicolons.

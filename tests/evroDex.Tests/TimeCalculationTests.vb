@@ -1,0 +1,103 @@
+Imports System.Net
+Imports evroDex
+
+''' <summary>
+''' Punches come in as the clock sends them (71: records through RecordVetroTransaction), which
+''' stores each one and works the employee's totals out again with tpCalcProfile.
+''' </summary>
+Public Class TimeCalculationTests
+
+    Private ReadOnly root As String
+
+    Public Sub New()
+        root = NewDataFolder()
+        VetroUDP.EP = New IPEndPoint(IPAddress.Loopback, 30304)
+        tpBririniaMod.TPTimeBeforeAutoLunch = 300
+        tpAsciiFile = Nothing
+    End Sub
+
+    ''' <summary>Ann Baker (user 1, profile 1): her punches, the newest first.</summary>
+    Private Shared Function Punch(ByVal ParamArray records() As String) As DataTable
+        For Each record As String In records
+            RecordVetroTransaction("71:" & record)
+        Next
+        Return New dsTransCalcTableAdapters.tblTransactionsTableAdapter().GetDataByProfileIdxDateRange(1, #1/1/2026#, #12/31/2026#)
+    End Function
+
+    Private Shared Function ProfileException() As Boolean
+        Return CBool(New dsTransCalcTableAdapters.tblProfileTableAdapter().GetDataByUserID(1).Rows(0)("Exception"))
+    End Function
+
+    <Fact>
+    Public Sub InAndOutGiveTheDaysMinutes()
+        Dim rows As DataTable = Punch("1,0001,2026-01-05,08:00", "0,0001,2026-01-05,12:00")
+        Dim out As DataRow = rows.Rows(0)
+        Assert.Equal(CInt(TPStatus.ClockOut), out("Status"))
+        Assert.Equal(240, out("TransTotal"))
+        Assert.Equal(240, out("DailyTotal"))
+        Assert.Equal(240, out("WeekTotal"))
+        Assert.Equal(240, out("RegularTime"))
+        Assert.False(ProfileException())
+    End Sub
+
+    <Fact>
+    Public Sub ShortBreakIsIgnoredAndLunchTakenPastTheThreshold()
+        ' A 10-minute break is under the shift's 15-minute BreakTime: 08:00 to 13:00 is one stretch
+        ' of 300 minutes, not over the 300-minute threshold, so no automatic lunch.
+        Dim rows As DataTable = Punch("1,0001,2026-01-05,08:00", "0,0001,2026-01-05,12:00", "1,0001,2026-01-05,12:10", "0,0001,2026-01-05,13:00")
+        Assert.Equal(300, rows.Rows(0)("TransTotal"))
+        Assert.True(CBool(rows.Rows(1)("Ignore")))
+        Assert.True(CBool(rows.Rows(2)("Ignore")))
+
+        ' 540 minutes is past the threshold: the shift's 30-minute lunch comes off.
+        rows = Punch("1,0001,2026-01-06,08:00", "0,0001,2026-01-06,17:00")
+        Assert.Equal(510, rows.Rows(0)("TransTotal"))
+        Assert.Equal(30, rows.Rows(0)("AutoLunchValue"))
+        Assert.Equal(810, rows.Rows(0)("WeekTotal"))
+    End Sub
+
+    <Fact>
+    Public Sub UnpairedPunchIsAnException()
+        Dim rows As DataTable = Punch("1,0001,2026-01-05,08:00", "1,0001,2026-01-05,09:00")
+        Assert.Equal(CInt(TPTotalContants.Exception), rows.Rows(0)("TransTotal"))
+        Assert.True(ProfileException())
+    End Sub
+
+    <Fact>
+    Public Sub OvertimeSplitsAtTheDailyAndWeeklyLimits()
+        ' The company pays overtime past 480 minutes a day and 2400 a week (Sunday to Saturday).
+        Dim rows As DataTable = Punch("1,0001,2026-01-05,07:00", "0,0001,2026-01-05,18:00")
+        Assert.Equal(480, rows.Rows(0)("RegularTime"))
+        Assert.Equal(150, rows.Rows(0)("OT1"))
+
+        For day As Integer = 6 To 10
+            rows = Punch("1,0001,2026-01-" & day.ToString("00") & ",08:00", "0,0001,2026-01-" & day.ToString("00") & ",16:30")
+        Next
+        ' Monday's 480 regular minutes and Tuesday to Friday make the week's 2400; Saturday's 480
+        ' are all overtime.
+        Assert.Equal(0, rows.Rows(0)("RegularTime"))
+        Assert.Equal(480, rows.Rows(0)("OT1"))
+        Dim totals As New DSTransTotals
+        Call New DSTransTotalsTableAdapters.tblTotalsTableAdapter().FillByProfileIdx(totals.tblTotals, 1)
+        Assert.Equal(1, totals.tblTotals.Rows.Count)
+        Assert.Equal(150 + 480, totals.tblTotals.Rows(0)("OT1"))
+    End Sub
+
+    <Fact>
+    Public Sub PunchIsRoundedToTheCompanysMinutes()
+        HostSql(root, "UPDATE tblCompany SET RoundingType = ?, RoundingMinutes = ?", 1, 15)
+        Dim rows As DataTable = Punch("1,0001,2026-01-05,08:07", "0,0001,2026-01-05,16:53")
+        Assert.Equal(#1/5/2026 8:00:00 AM#, rows.Rows(1)("CalcAsTransDate"))
+        Assert.Equal(#1/5/2026 4:53:00 PM#, rows.Rows(0)("TransDate"))
+        Assert.Equal(#1/5/2026 5:00:00 PM#, rows.Rows(0)("CalcAsTransDate"))
+    End Sub
+
+    <Fact>
+    Public Sub RecordThatCannotBeStoredIsKeptInFailedTrans()
+        RecordVetroTransaction("71:1,9999,2026-01-05,08:00")
+        RecordVetroTransaction("71:1,0001,not a date,08:00")
+        Assert.Equal(New String() {"71:1,9999,2026-01-05,08:00", "71:1,0001,not a date,08:00"}, IO.File.ReadAllLines(root & "Vetro/FailedTrans.TPD"))
+        Assert.Equal(0, Punch().Rows.Count)
+    End Sub
+
+End Class
