@@ -55,7 +55,7 @@ Public Module HostData
     End Function
 
     Public Sub RegisterDataPath(ByVal root As String)
-        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ZalvaRex Corporation\Time and Attendance IV\DataPath")
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ZalvaRex Corporation\Time and Attendance IV\DataPath\")
             key.SetValue("0", root)
         End Using
     End Sub
