@@ -159,7 +159,7 @@ Public Class WizNetSearch
         GlobalUDP.UDPClient.MulticastLoopback = False
 
         GlobalUDP.UDPClient.BeginReceive(New AsyncCallback(AddressOf ReceiveCallBack), GlobalUDP)
-        GlobalUDP.UDPClient.Send(gSendBytes, gSendBytes.Length, New IPEndPoint(IPAddress.Parse("255.255.255.255"), 30303))
+        GlobalUDP.UDPClient.Send(gSendBytes, gSendBytes.Length, New IPEndPoint(IPAddress.Parse(My.Settings.DiscoveryAddress), 30303))
 
 
     End Sub

@@ -103,6 +103,12 @@ Namespace dsTransCalcTableAdapters
             Return CStr(ScalarQuery("SELECT Password FROM tblAccessUsers WHERE UserName = ?", "Administrator"))
         End Function
 
+        Public Function GetDataByUserName(ByVal UserName As String) As DataTable
+            Dim dataTable As New DataTable("tblAccessUsers")
+            FillBy(dataTable, "SELECT * FROM tblAccessUsers WHERE UserName = ?", UserName)
+            Return dataTable
+        End Function
+
     End Class
 
     Public Class tblTransactionsTableAdapter

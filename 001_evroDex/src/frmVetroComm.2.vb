@@ -127,6 +127,7 @@ Partial Public Class frmVetroComm
         Me.tmrCheckTrans = New System.Windows.Forms.Timer(Me.components)
         Me.cmnuRightClickForm = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.mnuAddClock = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAddClockManual = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblFailedNetTrans = New System.Windows.Forms.Label()
         Me.cmnuRightClick.SuspendLayout()
         Me.mnuMain.SuspendLayout()
@@ -1184,15 +1185,21 @@ Partial Public Class frmVetroComm
         '
         'cmnuRightClickForm
         '
-        Me.cmnuRightClickForm.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddClock})
+        Me.cmnuRightClickForm.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddClock, Me.mnuAddClockManual})
         Me.cmnuRightClickForm.Name = "cmnuRightClickForm"
-        Me.cmnuRightClickForm.Size = New System.Drawing.Size(299, 26)
+        Me.cmnuRightClickForm.Size = New System.Drawing.Size(299, 48)
         '
         'mnuAddClock
         '
         Me.mnuAddClock.Name = "mnuAddClock"
         Me.mnuAddClock.Size = New System.Drawing.Size(298, 22)
         Me.mnuAddClock.Text = "Add New Vetro Time Clock Using Wizard..."
+        '
+        'mnuAddClockManual
+        '
+        Me.mnuAddClockManual.Name = "mnuAddClockManual"
+        Me.mnuAddClockManual.Size = New System.Drawing.Size(298, 22)
+        Me.mnuAddClockManual.Text = "Add Vetro Time Clock Manually..."
         '
         'lblFailedNetTrans
         '

@@ -794,7 +794,7 @@ Done:
         ' The discovery broadcast on port 30303 is sent on every exit from the wizard, including
         ' Cancel.
         Dim sendBuff As [Byte]() = System.Text.Encoding.ASCII.GetBytes("Discovery: Who is out there?")
-        GlobalUDP.UDPClient.Send(sendBuff, sendBuff.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse("255.255.255.255"), 30303))
+        GlobalUDP.UDPClient.Send(sendBuff, sendBuff.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(My.Settings.DiscoveryAddress), 30303))
 
     End Sub
 

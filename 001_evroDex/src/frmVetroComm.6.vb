@@ -625,7 +625,7 @@ Partial Public Class frmVetroComm
             ' Discovery is broadcast to every host on port 30303 through GlobalUDP, not the
             ' per-clock VetroUDP client. A send failure shows the exception text and then the
             ' advice message.
-            GlobalUDP.UDPClient.Send(msg, msg.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse("255.255.255.255"), 30303))
+            GlobalUDP.UDPClient.Send(msg, msg.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(My.Settings.DiscoveryAddress), 30303))
         Catch ex As Exception
             MsgBox(ex.Message)
             MsgBox("Unable to transmit discovery message.   Check network connectivity and ensure that no other instances of this program are running.")
@@ -636,7 +636,7 @@ Partial Public Class frmVetroComm
         Try
             '2.Check to make sure that the server is able to receive data through UDP.
             Dim msg() As Byte = Encoding.ASCII.GetBytes("Discovery: Who is out there?")
-            GlobalUDP.UDPClient.Send(msg, msg.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse("255.255.255.255"), 30303))
+            GlobalUDP.UDPClient.Send(msg, msg.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(My.Settings.DiscoveryAddress), 30303))
         Catch ex As Exception
             MsgBox(ex.Message)
             MsgBox("Unable to transmit discovery message.   Check network connectivity and ensure that no other instances of this program are running.")
@@ -649,7 +649,7 @@ Partial Public Class frmVetroComm
         mnuNewStationWizard.PerformClick()
     End Sub
 
-    Private Sub mnuAddClockManual_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuAddClockManual_Click(sender As System.Object, e As System.EventArgs) Handles mnuAddClockManual.Click
         'Add a clock manually....
         Dim dlgAddClock As New DiaAddClock
 

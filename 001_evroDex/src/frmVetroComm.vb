@@ -58,6 +58,7 @@ Partial Public Class frmVetroComm
     Friend WithEvents tmrCheckTrans As System.Windows.Forms.Timer
     Friend WithEvents cmnuRightClickForm As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents mnuAddClock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAddClockManual As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuViewByIP As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblFailedNetTrans As System.Windows.Forms.Label
     Friend WithEvents mnuCheckNetworkTrans As System.Windows.Forms.ToolStripMenuItem
@@ -110,6 +111,49 @@ Partial Public Class frmVetroComm
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' The start: where the data is and who logs in, the databases brought up to date, the
+    ''' licence (a copy without a valid serial number stops here), then the clocks, the two UDP
+    ''' sockets and the timers that start the clock server and the polling.
+    ''' </summary>
+    Private Sub frmVetroComm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        CheckForExistingInstance()
+        TPGetAppPath()
+        TPGetRegistryEntries()
+        If Not TPGetLogin() Then End
+        My.Settings("tpNetworkConnectionString") = TPChangeDatabaseDataSource(My.Settings("tpNetworkConnectionString"), TPDataPath.Root & "tpNetwork.mdb")
+        tpUpdateDatabaseDesign()
+        UpdatetpNetworkDatabase()
+        If Not GetSystemInformation() Then
+            MsgBox("The Vetro Data Manager is not registered: the ZalvaRex database at " & TPDataPath.Root & " holds no valid serial number.", MsgBoxStyle.Critical)
+            End
+        End If
+        GetRegInfo()
+        AsciiFileSetup()
+        g_QueryCanceLAutoPlay = RegisterWindowMessage("QueryCancelAutoPlay")
+
+        PicVetroLst = {picVetro0, picVetro1, picVetro2, picVetro3, picVetro4, picVetro5, picVetro6, picVetro7, picVetro8, picVetro9, _
+                       picVetro10, picVetro11, picVetro12, picVetro13, picVetro14, picVetro15, picVetro16, picVetro17, picVetro18, picVetro19}
+        lblVetroLst = {lblVetroTitle0, lblVetroTitle1, lblVetroTitle2, lblVetroTitle3, lblVetroTitle4, lblVetroTitle5, lblVetroTitle6, lblVetroTitle7, lblVetroTitle8, lblVetroTitle9, _
+                       lblVetroTitle10, lblVetroTitle11, lblVetroTitle12, lblVetroTitle13, lblVetroTitle14, lblVetroTitle15, lblVetroTitle16, lblVetroTitle17, lblVetroTitle18, lblVetroTitle19}
+        lblConnLst = {lblConn0, lblConn1, lblConn2, lblConn3, lblConn4, lblConn5, lblConn6, lblConn7, lblConn8, lblConn9, _
+                      lblConn10, lblConn11, lblConn12, lblConn13, lblConn14, lblConn15, lblConn16, lblConn17, lblConn18, lblConn19}
+
+        ' Commands and their replies on port 30304; the search for clocks on 30303.
+        KeepRunning = True
+        VetroUDP.UDPClient = New System.Net.Sockets.UdpClient(30304)
+        VetroUDP.EP = New System.Net.IPEndPoint(System.Net.IPAddress.Any, 0)
+        GlobalUDP.UDPClient = New System.Net.Sockets.UdpClient(New System.Net.IPEndPoint(System.Net.IPAddress.Any, 30303))
+        GlobalUDP.UDPClient.EnableBroadcast = True
+
+        GetVetroStations()
+        DisplayVetroStations()
+        SetDateTimeSync()
+        tmrThread.Enabled = True
+        tmrDisplay.Enabled = True
+        tmrUpdateChecker.Enabled = True
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _

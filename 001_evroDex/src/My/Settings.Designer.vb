@@ -66,6 +66,19 @@ Namespace My
                 Return CType(Me("tpNetworkConnectionString"), String)
             End Get
         End Property
+
+        '''<summary>
+        '''Where the search for clocks ("Discovery: Who is out there?") is sent: every clock on the
+        '''network by default.
+        '''</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("255.255.255.255")> _
+        Public ReadOnly Property DiscoveryAddress() As String
+            Get
+                Return CType(Me("DiscoveryAddress"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
