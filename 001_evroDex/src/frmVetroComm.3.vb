@@ -200,11 +200,11 @@ Partial Public Class frmVetroComm
 
         End If
 
-        ' Only the first colon splits the label from the path. Example: "Location:C:\Out\a.txt"
+        ' Only the first colon splits the label from the path, and the blank after it goes. Example: "Location: C:\Out\a.txt"
         ' gives "C:\Out\a.txt". With no colon, IndexOf returns -1 and the whole line is used.
         Dim intlocationstart As Integer = strRead(2).IndexOf(":")
 
-        tpVetroMod.tpAsciiFile.FileLocation = (strRead(2).Substring((intlocationstart + 1)))
+        tpVetroMod.tpAsciiFile.FileLocation = (strRead(2).Substring((intlocationstart + 1))).Trim
         ' The menu only appears when the file exists and has at least three lines; a shorter file
         ' throws and the Catch leaves it hidden.
         mnuAsciiOutput.Visible = True

@@ -182,8 +182,8 @@ Partial Module tpMod
     End Function
 
     ''' <summary>
-    ''' Minimize to System Tray: the window leaves the taskbar for an icon in the tray, and a click
-    ''' on the icon brings it back as it was.
+    ''' Minimize to System Tray: the window is hidden behind an icon in the tray, and a click on
+    ''' the icon brings it back as it was.
     ''' </summary>
     Public Class minToTray
         Public Shared restoreWindowState As FormWindowState = FormWindowState.Normal
@@ -195,13 +195,13 @@ Partial Module tpMod
                 tray = New NotifyIcon With {.Icon = frm.Icon, .Text = frm.Text}
                 AddHandler tray.Click, Sub()
                                            tray.Visible = False
-                                           frm.ShowInTaskbar = True
                                            frm.WindowState = restoreWindowState
+                                           frm.Show()
                                            frm.Activate()
                                        End Sub
             End If
             tray.Visible = True
-            frm.ShowInTaskbar = False
+            frm.Hide()
         End Sub
     End Class
 

@@ -340,7 +340,7 @@ Module tpVetroMod
             Next
 
             If tpAsciiFile.Enabled Then
-                File.AppendAllText(Path.Combine(tpAsciiFile.FileLocation.Trim, "VetroTransactions.txt"), _
+                File.AppendAllText(Path.Combine(tpAsciiFile.FileLocation, "VetroTransactions.txt"), _
                                    status & "," & fields(1) & "," & Format(punch, "yyyy-MM-dd,HH:mm") & "," & stationName & vbCrLf)
                 If Not tpAsciiFile.tpDatabaseEnabled Then Exit Sub
             End If
