@@ -28,7 +28,7 @@ Public Class WizNetSearch
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Try
             GlobalUDP.UDPClient = New UdpClient
-            GlobalUDP.EP = New IPEndPoint(IPAddress.Parse("255.255.255.255"), 30303)
+            GlobalUDP.EP = New IPEndPoint(IPAddress.Parse(My.Settings.DiscoveryAddress), 30303)
 
             Dim RecepIEP As New IPEndPoint(IPAddress.Any, 30303)
             Dim sendbuffer As Byte() = Encoding.ASCII.GetBytes("Discovery: Who is out there?")
@@ -37,7 +37,7 @@ Public Class WizNetSearch
             GlobalUDP.UDPClient.EnableBroadcast = True
             GlobalUDP.UDPClient.MulticastLoopback = False
             GlobalUDP.UDPClient.BeginReceive(AddressOf ReceiveCallBack, GlobalUDP)
-            GlobalUDP.UDPClient.Send(sendbuffer, sendbuffer.Length, New IPEndPoint(IPAddress.Parse("255.255.255.255"), 30303))
+            GlobalUDP.UDPClient.Send(sendbuffer, sendbuffer.Length, New IPEndPoint(IPAddress.Parse(My.Settings.DiscoveryAddress), 30303))
 
             VetroUDP.UDPClient = New UdpClient(30304)
             tpVetroMod.AddNew_F = True
