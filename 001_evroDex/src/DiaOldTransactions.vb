@@ -16,10 +16,10 @@ Public Class DiaOldTransactions
                 cmd = cmd & nudNoTrans.Value.ToString.PadLeft(5, "0"c)
                 Dim send_buffer As [Byte]() = System.Text.Encoding.ASCII.GetBytes(cmd)
 
-                ' Sends to the address last stored in VetroUDP.EP; after Connect, Send calls that
-                ' name an endpoint throw.
-                VetroUDP.UDPClient.Connect(VetroUDP.EP.Address, 30304)
-                VetroUDP.UDPClient.Send(send_buffer, send_buffer.Length)
+                ' Sent to the selected clock like every other command, without connecting the
+                ' shared socket (a connected socket refuses the later sends that name an endpoint).
+                VetroUDP.EP = New System.Net.IPEndPoint(System.Net.IPAddress.Parse(Vetro(VetroIndex).IPAddress), 30304)
+                VetroUDP.UDPClient.Send(send_buffer, send_buffer.Length, VetroUDP.EP)
 
                 TimeOut_F = False
                 tmrAckTimeOut.Interval = 10000
