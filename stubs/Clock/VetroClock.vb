@@ -25,6 +25,8 @@ Public Class Clock
     Public Settings As New Dictionary(Of String, String)
     Public Users As New List(Of String)
     Public Punches As New List(Of String)
+    ' The program's last 40: answer, the employee's hours.
+    Public LastHours As String
 
     Private commands, search As UdpClient
     Private program As New IPEndPoint(IPAddress.Loopback, 30304)
@@ -167,6 +169,7 @@ Public Class Clock
                     Thread.Sleep(200)
                     Return "74:" & text & "+" & user(0) & "+" & user(3) & "+" & user(1) & "+" & user(2)
                 Case "40:"
+                    LastHours = text
                     Console.WriteLine(text)
                     Return Nothing
                 Case Else

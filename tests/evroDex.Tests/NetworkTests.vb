@@ -1,0 +1,234 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports evroDex
+
+''' <summary>
+''' The network jobs, run through the program's own dialogs and timers against the clock
+''' stand-in on 127.0.0.2, with the program's clock server listening on 30304 as at the start.
+''' </summary>
+Public Class NetworkTests
+    Implements IDisposable
+
+    Private ReadOnly root As String
+    Private ReadOnly window As New frmVetroComm
+    Private ReadOnly clock As VetroClock.Clock
+
+    Public Sub New()
+        root = NewDataFolder()
+        clock = New VetroClock.Clock("127.0.0.2", "000123", root & "clock")
+        clock.Start()
+        Call New dsNetworkTableAdapters.tbl4520TableAdapter().Insert4520Row("Front Door", "4520-000123", "Acme", "", "02.19", "", "127.0.0.2", "255.0.0.0", "00-0A-35-00-01-23", "123456", False, 1, True)
+        window.GetVetroStations()
+        VetroIndex = 0
+        Vetro(0).Connected = True
+        tpAsciiFile = Nothing
+        KeepRunning = True
+        VetroUDP.UDPClient = New UdpClient(30304)
+        VetroUDP.EP = New IPEndPoint(IPAddress.Any, 0)
+        Dim server As New Threading.Thread(AddressOf window.ServerThread) With {.IsBackground = True}
+        server.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        KeepRunning = False
+        VetroUDP.UDPClient.Close()
+        clock.Dispose()
+        window.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Shows a dialog as the program does and acts in it as a user would: act runs whenever the
+    ''' program is idle until it says it is done; message boxes are closed as they come up.
+    ''' </summary>
+    Private Shared Function Run(Of T As Form)(ByVal dialog As T, ByVal act As Func(Of T, Boolean)) As DialogResult
+        Dim done, busy As Boolean
+        Dim answer As EventHandler = Sub()
+                                         For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                             If form.GetType().Name = "MessageBoxForm" Then form.Close()
+                                         Next
+                                         ' The program's own waits run the message loop, so act can be re-entered.
+                                         If done Or busy Or Not dialog.Visible Then Exit Sub
+                                         busy = True
+                                         done = act(dialog)
+                                         busy = False
+                                     End Sub
+        AddHandler Application.Idle, answer
+        Try
+            Return dialog.ShowDialog()
+        Finally
+            RemoveHandler Application.Idle, answer
+        End Try
+    End Function
+
+    Private Shared Function Click(ByVal button As Button) As Boolean
+        button.PerformClick()
+        Return True
+    End Function
+
+    ''' <summary>Runs one of the main window's own handlers, as its timer or menu would.</summary>
+    Private Sub Handle(ByVal name As String)
+        Dim answer As EventHandler = Sub()
+                                         For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                             If form.GetType().Name = "MessageBoxForm" Then form.Close()
+                                         Next
+                                     End Sub
+        AddHandler Application.Idle, answer
+        Try
+            GetType(frmVetroComm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {Nothing, EventArgs.Empty})
+        Finally
+            RemoveHandler Application.Idle, answer
+        End Try
+    End Sub
+
+    Private Shared Function Clocks() As DataRow
+        Return New dsNetworkTableAdapters.tbl4520TableAdapter().GetDataBySN("4520-000123").Rows(0)
+    End Function
+
+    Private Shared Function Punches() As DataTable
+        Return New dsTransCalcTableAdapters.tblTransactionsTableAdapter().GetDataByProfileIdxDateRange(1, #1/1/2000#, Now)
+    End Function
+
+    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        Do Until condition() Or Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub PollCollectsPunchesAndTheClockGetsTheHours()
+        ' The week starts at midnight of the first punch's day.
+        Dim started As Date = Now.AddHours(-2)
+        HostSql(root, "UPDATE tblProfile SET WeekDefinition = ?", CInt(started.DayOfWeek))
+        clock.Punch(1, True, False, started)
+        clock.Punch(1, False, False, started.AddHours(1))
+        Vetro(0).Connected = False
+
+        Handle("tmrCheckTrans_Tick")
+        Assert.True(Vetro(0).Connected)
+        Dim rows As DataTable = Punches()
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.Equal(60, rows.Rows(0)("TransTotal"))
+        Assert.Equal("Front Door", rows.Rows(0)("StationName"))
+        Assert.All(clock.Punches, Sub(p) Assert.EndsWith(",1", p))
+
+        clock.LastHours = Nothing
+        clock.Punch(1, True, False, Now)
+        WaitFor(Function() clock.LastHours IsNot Nothing)
+        Assert.Equal("Hours:   1.00", clock.LastHours)
+    End Sub
+
+    <Fact>
+    Public Sub GetNewTransactionsFromClock()
+        clock.Punch(7, True, True, #1/5/2026 8:00:00 AM#)
+        Run(New DiaNetGetTransactions, Function(d) Click(d.btnRetrieve))
+        Dim rows As DataTable = New dsTransCalcTableAdapters.tblTransactionsTableAdapter().GetDataByProfileIdxDateRange(3, #1/1/2026#, #1/6/2026#)
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal(CInt(TPTransTypeValue.iButton), rows.Rows(0)("TransType"))
+    End Sub
+
+    <Fact>
+    Public Sub SetClockNameAndPassword()
+        Run(New DiaSetLogicalName, Function(d)
+                                       d.TxtStationName.Text = "Lobby"
+                                       d.OK_Button.PerformClick()
+                                       Return True
+                                   End Function)
+        Run(New DiaSetAdminPassword, Function(d)
+                                         d.txtAdminPassword.Text = "654321"
+                                         d.OK_Button.PerformClick()
+                                         Return True
+                                     End Function)
+        Assert.Equal("Lobby", clock.Settings("Name"))
+        Assert.Equal("654321", clock.Settings("Password"))
+        Assert.Equal("Lobby", Clocks()("LogicalName"))
+        Assert.Equal("654321", Clocks()("Password"))
+    End Sub
+
+    <Fact>
+    Public Sub SetDateAndTimeNowAndChosen()
+        Run(New DiaDateTime, Function(d) Click(d.OK_Button))
+        Assert.StartsWith(Format(Now, "yyyyMMdd"), clock.Settings("DateTime"))
+        Run(New DiaDateTime, Function(d)
+                                 d.rbCustom.Checked = True
+                                 d.dtpDate.Value = #3/4/2025#
+                                 d.OK_Button.PerformClick()
+                                 Return True
+                             End Function)
+        Assert.StartsWith("20250304", clock.Settings("DateTime"))
+    End Sub
+
+    <Fact>
+    Public Sub UserSetupGoesToTheClockAndComesBack()
+        Run(New FrmProgress, Function(d)
+                                 If Not d.lblStatus.Text.Contains("successfully") Then Return False
+                                 d.btnClose.PerformClick()
+                                 Return True
+                             End Function)
+        Assert.Equal(3, clock.Users.Count)
+        Assert.Equal("1,0001,010000012A3B4CE5,Ann Baker", clock.Users(0))
+
+        ' An iButton changed at the clock reaches the employee's profile.
+        clock.Users(0) = "1,0001,01FFFFFF123456E5,Ann Baker"
+        Run(New diaNetGetUserSetup, Function(d) Click(d.btnRetrieve))
+        Dim profile As DataRow = New dsTransCalcTableAdapters.tblProfileTableAdapter().GetDataByUserID(1).Rows(0)
+        Assert.Equal("FFFFFF123456", profile("iButton"))
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesReadTheClocksSettings()
+        clock.Settings("Company") = "Acme Corp"
+        clock.Settings("Firmware") = "0305"
+        clock.Settings("DHCP") = "On"
+        Run(New DiaProperties, Function(d) Click(d.btnClose))
+        Assert.Equal("Acme Corp", Clocks()("CompanyName"))
+        Assert.Equal("03.05", Clocks()("FirmwareVersion"))
+        Assert.True(CBool(Clocks()("DHCP_Enabled")))
+    End Sub
+
+    <Fact>
+    Public Sub NetResetNewAndThePollStillWorks()
+        clock.Punch(1, True, False, #1/5/2026 8:00:00 AM#)
+        clock.Punch(1, False, False, #1/5/2026 9:00:00 AM#)
+        Handle("tmrCheckTrans_Tick")
+        Run(New DiaOldTransactions, Function(d)
+                                        d.nudNoTrans.Value = 1
+                                        d.Button1.PerformClick()
+                                        Return True
+                                    End Function)
+        Assert.EndsWith(",0", clock.Punches(1))
+        Handle("tmrCheckTrans_Tick")
+        Assert.EndsWith(",1", clock.Punches(1))
+        Assert.Equal(3, Punches().Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DateTimeSettingsForAllClocksAndTheTimedSync()
+        Run(New FrmAllDateTime, Function(d)
+                                    d.rbSync.Checked = True
+                                    d.nudInterval.Value = 3
+                                    d.btnClose.PerformClick()
+                                    Return True
+                                End Function)
+        Assert.True(CBool(Clocks()("Sync_Enabled")))
+        Assert.Equal(3, Clocks()("Sync_Interval"))
+
+        window.GetVetroStations()
+        window.SetDateTimeSync()
+        Assert.Equal(3 * 60 * 60 * 1000, TxTime_Interval)
+        Handle("tmrSync_Tick")
+        Assert.StartsWith(Format(Now, "yyyyMMdd"), clock.Settings("DateTime"))
+    End Sub
+
+    <Fact>
+    Public Sub FailedTransactionsAreCollectedAgain()
+        IO.Directory.CreateDirectory(root & "Vetro")
+        IO.File.WriteAllLines(root & "Vetro/FailedTrans.TPD", {"71:1,0001,2026-01-05,08:00", "71:1,9999,2026-01-05,08:00"})
+        Handle("mnuCheckNetworkTrans_Click")
+        Assert.Equal(1, Punches().Rows.Count)
+        Assert.Equal({"71:1,9999,2026-01-05,08:00"}, IO.File.ReadAllLines(root & "Vetro/FailedTrans.TPD"))
+    End Sub
+
+End Class
