@@ -5,7 +5,8 @@
 ' sender. A punch made at the clock is kept and sent on when the program asks for it.
 '
 '   mono VetroClock.exe <address> <6-digit serial> <state folder>
-'   then, on its input:  punch <user> in|out [ibutton] [date and time]   show   quit
+'   then, on its input:  punch <user> in|out [ibutton] [date and time]   usb <drive folder>
+'                        show   quit
 '
 ' State folder: clock.txt (Name=, Company=, Password=, ... one setting a line), users.txt (one
 ' user a line: enable,user ID,iButton,name) and punches.txt (one punch a line: status,user ID,
@@ -208,6 +209,63 @@ Public Class Clock
         Send("70:" & userID.ToString("0000"), program)
     End Sub
 
+    ''' <summary>
+    ''' The clock's USB menu, "Read USB Drive": it takes the files the program left for it on the
+    ''' drive (employees V&lt;serial&gt;.TPS, settings V&lt;serial&gt;.TPI, or V000000.TPS/.TPI for a
+    ''' new station) into its state and removes them, then writes its identity (V&lt;serial&gt;A.TPI),
+    ''' its users (V&lt;serial&gt;A.TPS) and its new punches (V&lt;serial&gt;A.TPD), CRLF lines.
+    ''' </summary>
+    Public Sub Usb(ByVal drive As String)
+        SyncLock gate
+            For Each name As String In New String() {"V000000.TPS", "V" & Serial & ".TPS"}
+                Dim file As String = IO.Path.Combine(drive, name)
+                If Not IO.File.Exists(file) Then Continue For
+                Users.Clear()
+                For Each line As String In IO.File.ReadAllLines(file)
+                    Dim user() As String = line.Split(New Char() {","c}, 4)
+                    If user.Length = 4 Then Users.Add(user(0) & "," & user(1) & "," & user(2) & "," & user(3).Trim.Trim(""""c).Trim)
+                Next
+                IO.File.Delete(file)
+            Next
+            For Each name As String In New String() {"V000000.TPI", "V" & Serial & ".TPI"}
+                Dim file As String = IO.Path.Combine(drive, name)
+                If Not IO.File.Exists(file) Then Continue For
+                For Each line As String In IO.File.ReadAllLines(file)
+                    Dim value As String = Mid(line, 4).Trim
+                    Select Case Left(line, 3)
+                        Case "22:" : Settings("Made") = Date.ParseExact(value, "yyyyMMddHHmm", Nothing).ToString("yyyy-MM-dd HH:mm")
+                        Case "24:" : Settings("Name") = value
+                        Case "25:" : Settings("Company") = value
+                        Case "27:" : Settings("Password") = value
+                        Case "28:" : Settings("IP") = value
+                        Case "29:" : Settings("Mask") = value
+                        Case "31:" : Settings("DHCP") = If(value = "Y", "On", "Off")
+                        Case "47:"
+                            For i As Integer = Math.Max(0, Punches.Count - CInt(value)) To Punches.Count - 1
+                                Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "0"
+                            Next
+                    End Select
+                Next
+                IO.File.Delete(file)
+            Next
+
+            Dim made As String = Date.Parse(Settings("Made")).ToString("yyyyMMddHHmm")
+            IO.File.WriteAllText(IO.Path.Combine(drive, "V" & Serial & "A.TPI"),
+                                 String.Join(vbCrLf, {"50:VETRO", "51:4520" & Serial, "52:" & made, "53:" & Settings("Firmware"), "54:" & Settings("Name"),
+                                                     "55:" & Settings("Company"), "56:", "57:" & Settings("Password")}) & vbCrLf)
+            IO.File.WriteAllText(IO.Path.Combine(drive, "V" & Serial & "A.TPS"),
+                                 String.Concat(Users.Select(Function(u) String.Join(",", u.Split(New Char() {","c}, 4).Take(3)) & ",""" & u.Split(New Char() {","c}, 4)(3) & """" & vbCrLf)))
+            Dim sending As New List(Of String)
+            For i As Integer = 0 To Punches.Count - 1
+                If Not Punches(i).EndsWith(",0") Then Continue For
+                sending.Add(Left(Punches(i), Punches(i).Length - 2) & vbCrLf)
+                Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "1"
+            Next
+            If sending.Count > 0 Then IO.File.WriteAllText(IO.Path.Combine(drive, "V" & Serial & "A.TPD"), String.Concat(sending))
+        End SyncLock
+        Save()
+    End Sub
+
 End Class
 
 Public Module VetroClock
@@ -228,10 +286,13 @@ Public Module VetroClock
                     Case "punch"
                         Dim at As String = String.Join(" ", words.Skip(3).Where(Function(w) w <> "ibutton"))
                         clock.Punch(CInt(words(1)), words(2) = "in", words.Contains("ibutton"), If(at = "", Now, Date.Parse(at)))
+                    Case "usb"
+                        clock.Usb(words(1))
+                        Console.WriteLine("USB drive read and written.")
                     Case "show"
                         Console.WriteLine(String.Join(Environment.NewLine, clock.Settings.Select(Function(s) s.Key & "=" & s.Value).Concat(clock.Users).Concat(clock.Punches)))
                     Case Else
-                        Console.WriteLine("commands: punch <user> in|out [ibutton] [date and time], show, quit")
+                        Console.WriteLine("commands: punch <user> in|out [ibutton] [date and time], usb <drive folder>, show, quit")
                 End Select
             Loop
         End Using
