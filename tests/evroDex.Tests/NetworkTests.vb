@@ -1,6 +1,5 @@
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
 Imports evroDex
 
 ''' <summary>
@@ -37,50 +36,6 @@ Public Class NetworkTests
         window.Dispose()
     End Sub
 
-    ''' <summary>
-    ''' Shows a dialog as the program does and acts in it as a user would: act runs whenever the
-    ''' program is idle until it says it is done; message boxes are closed as they come up.
-    ''' </summary>
-    Private Shared Function Run(Of T As Form)(ByVal dialog As T, ByVal act As Func(Of T, Boolean)) As DialogResult
-        Dim done, busy As Boolean
-        Dim answer As EventHandler = Sub()
-                                         For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                             If form.GetType().Name = "MessageBoxForm" Then form.Close()
-                                         Next
-                                         ' The program's own waits run the message loop, so act can be re-entered.
-                                         If done Or busy Or Not dialog.Visible Then Exit Sub
-                                         busy = True
-                                         done = act(dialog)
-                                         busy = False
-                                     End Sub
-        AddHandler Application.Idle, answer
-        Try
-            Return dialog.ShowDialog()
-        Finally
-            RemoveHandler Application.Idle, answer
-        End Try
-    End Function
-
-    Private Shared Function Click(ByVal button As Button) As Boolean
-        button.PerformClick()
-        Return True
-    End Function
-
-    ''' <summary>Runs one of the main window's own handlers, as its timer or menu would.</summary>
-    Private Sub Handle(ByVal name As String)
-        Dim answer As EventHandler = Sub()
-                                         For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                             If form.GetType().Name = "MessageBoxForm" Then form.Close()
-                                         Next
-                                     End Sub
-        AddHandler Application.Idle, answer
-        Try
-            GetType(frmVetroComm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {Nothing, EventArgs.Empty})
-        Finally
-            RemoveHandler Application.Idle, answer
-        End Try
-    End Sub
-
     Private Shared Function Clocks() As DataRow
         Return New dsNetworkTableAdapters.tbl4520TableAdapter().GetDataBySN("4520-000123").Rows(0)
     End Function
@@ -106,12 +61,13 @@ Public Class NetworkTests
         clock.Punch(1, False, False, started.AddHours(1))
         Vetro(0).Connected = False
 
-        Handle("tmrCheckTrans_Tick")
+        Invoke(window, "tmrCheckTrans_Tick")
         Assert.True(Vetro(0).Connected)
         Dim rows As DataTable = Punches()
         Assert.Equal(2, rows.Rows.Count)
         Assert.Equal(60, rows.Rows(0)("TransTotal"))
         Assert.Equal("Front Door", rows.Rows(0)("StationName"))
+        WaitFor(Function() clock.Punches.All(Function(p) p.EndsWith(",1")))
         Assert.All(clock.Punches, Sub(p) Assert.EndsWith(",1", p))
 
         clock.LastHours = Nothing
@@ -123,7 +79,7 @@ Public Class NetworkTests
     <Fact>
     Public Sub GetNewTransactionsFromClock()
         clock.Punch(7, True, True, #1/5/2026 8:00:00 AM#)
-        Run(New DiaNetGetTransactions, Function(d) Click(d.btnRetrieve))
+        ShowAndAct(New DiaNetGetTransactions, Function(d) Click(d.btnRetrieve))
         Dim rows As DataTable = New dsTransCalcTableAdapters.tblTransactionsTableAdapter().GetDataByProfileIdxDateRange(3, #1/1/2026#, #1/6/2026#)
         Assert.Equal(1, rows.Rows.Count)
         Assert.Equal(CInt(TPTransTypeValue.iButton), rows.Rows(0)("TransType"))
@@ -131,12 +87,12 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub SetClockNameAndPassword()
-        Run(New DiaSetLogicalName, Function(d)
+        ShowAndAct(New DiaSetLogicalName, Function(d)
                                        d.TxtStationName.Text = "Lobby"
                                        d.OK_Button.PerformClick()
                                        Return True
                                    End Function)
-        Run(New DiaSetAdminPassword, Function(d)
+        ShowAndAct(New DiaSetAdminPassword, Function(d)
                                          d.txtAdminPassword.Text = "654321"
                                          d.OK_Button.PerformClick()
                                          Return True
@@ -149,9 +105,9 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub SetDateAndTimeNowAndChosen()
-        Run(New DiaDateTime, Function(d) Click(d.OK_Button))
+        ShowAndAct(New DiaDateTime, Function(d) Click(d.OK_Button))
         Assert.StartsWith(Format(Now, "yyyyMMdd"), clock.Settings("DateTime"))
-        Run(New DiaDateTime, Function(d)
+        ShowAndAct(New DiaDateTime, Function(d)
                                  d.rbCustom.Checked = True
                                  d.dtpDate.Value = #3/4/2025#
                                  d.OK_Button.PerformClick()
@@ -162,7 +118,7 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub UserSetupGoesToTheClockAndComesBack()
-        Run(New FrmProgress, Function(d)
+        ShowAndAct(New FrmProgress, Function(d)
                                  If Not d.lblStatus.Text.Contains("successfully") Then Return False
                                  d.btnClose.PerformClick()
                                  Return True
@@ -172,7 +128,7 @@ Public Class NetworkTests
 
         ' An iButton changed at the clock reaches the employee's profile.
         clock.Users(0) = "1,0001,01FFFFFF123456E5,Ann Baker"
-        Run(New diaNetGetUserSetup, Function(d) Click(d.btnRetrieve))
+        ShowAndAct(New diaNetGetUserSetup, Function(d) Click(d.btnRetrieve))
         Dim profile As DataRow = New dsTransCalcTableAdapters.tblProfileTableAdapter().GetDataByUserID(1).Rows(0)
         Assert.Equal("FFFFFF123456", profile("iButton"))
     End Sub
@@ -182,7 +138,7 @@ Public Class NetworkTests
         clock.Settings("Company") = "Acme Corp"
         clock.Settings("Firmware") = "0305"
         clock.Settings("DHCP") = "On"
-        Run(New DiaProperties, Function(d) Click(d.btnClose))
+        ShowAndAct(New DiaProperties, Function(d) Click(d.btnClose))
         Assert.Equal("Acme Corp", Clocks()("CompanyName"))
         Assert.Equal("03.05", Clocks()("FirmwareVersion"))
         Assert.True(CBool(Clocks()("DHCP_Enabled")))
@@ -192,21 +148,22 @@ Public Class NetworkTests
     Public Sub NetResetNewAndThePollStillWorks()
         clock.Punch(1, True, False, #1/5/2026 8:00:00 AM#)
         clock.Punch(1, False, False, #1/5/2026 9:00:00 AM#)
-        Handle("tmrCheckTrans_Tick")
-        Run(New DiaOldTransactions, Function(d)
+        Invoke(window, "tmrCheckTrans_Tick")
+        ShowAndAct(New DiaOldTransactions, Function(d)
                                         d.nudNoTrans.Value = 1
                                         d.Button1.PerformClick()
                                         Return True
                                     End Function)
         Assert.EndsWith(",0", clock.Punches(1))
-        Handle("tmrCheckTrans_Tick")
+        Invoke(window, "tmrCheckTrans_Tick")
+        WaitFor(Function() clock.Punches(1).EndsWith(",1"))
         Assert.EndsWith(",1", clock.Punches(1))
         Assert.Equal(3, Punches().Rows.Count)
     End Sub
 
     <Fact>
     Public Sub DateTimeSettingsForAllClocksAndTheTimedSync()
-        Run(New FrmAllDateTime, Function(d)
+        ShowAndAct(New FrmAllDateTime, Function(d)
                                     d.rbSync.Checked = True
                                     d.nudInterval.Value = 3
                                     d.btnClose.PerformClick()
@@ -218,7 +175,7 @@ Public Class NetworkTests
         window.GetVetroStations()
         window.SetDateTimeSync()
         Assert.Equal(3 * 60 * 60 * 1000, TxTime_Interval)
-        Handle("tmrSync_Tick")
+        Invoke(window, "tmrSync_Tick")
         Assert.StartsWith(Format(Now, "yyyyMMdd"), clock.Settings("DateTime"))
     End Sub
 
@@ -226,7 +183,7 @@ Public Class NetworkTests
     Public Sub FailedTransactionsAreCollectedAgain()
         IO.Directory.CreateDirectory(root & "Vetro")
         IO.File.WriteAllLines(root & "Vetro/FailedTrans.TPD", {"71:1,0001,2026-01-05,08:00", "71:1,9999,2026-01-05,08:00"})
-        Handle("mnuCheckNetworkTrans_Click")
+        Invoke(window, "mnuCheckNetworkTrans_Click")
         Assert.Equal(1, Punches().Rows.Count)
         Assert.Equal({"71:1,9999,2026-01-05,08:00"}, IO.File.ReadAllLines(root & "Vetro/FailedTrans.TPD"))
     End Sub
