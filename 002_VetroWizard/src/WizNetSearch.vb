@@ -89,8 +89,8 @@ Public Class WizNetSearch
         Dim X As Integer
 
         For X = 0 To 19
-            If Main.Vetro(X).Visible AndAlso S = Main.Vetro(X).IPAddress Then
-                Main.Vetro(X).Connected = True
+            If tpVetroMod.Vetro(X).Visible AndAlso S = tpVetroMod.Vetro(X).IPAddress Then
+                tpVetroMod.Vetro(X).Connected = True
             End If
         Next X
     End Sub
@@ -116,8 +116,8 @@ Public Class WizNetSearch
                 tmpData = ReceiveBuffer.Split("+")
                 NewStationInfo = tmpData(3)
                 IsNewStation = True
-                For X = 0 To Main.Vetro.GetUpperBound(0)
-                    If Main.Vetro(X).Visible AndAlso Main.Vetro(X).ModelNumber & "-" & Main.Vetro(X).SerialNumber = NewStationInfo Then
+                For X = 0 To tpVetroMod.Vetro.GetUpperBound(0)
+                    If tpVetroMod.Vetro(X).Visible AndAlso tpVetroMod.Vetro(X).ModelNumber & "-" & tpVetroMod.Vetro(X).SerialNumber = NewStationInfo Then
                         IsNewStation = False
                     End If
                 Next X
@@ -133,19 +133,19 @@ Public Class WizNetSearch
     End Function
 
     Public Function SetVetroInfo(ByVal V() As String) As Boolean
-        Main.VetroNew.IPAddress = V(0)
-        Main.VetroNew.MACAddress = V(2)
-        Main.VetroNew.ModelNumber = V(3).Substring(0, 4)
-        Main.VetroNew.SerialNumber = V(3).Substring(5)
-        Main.VetroNew.MfgDateTime = V(5)
-        Main.VetroNew.FirmwareVersion = V(6)
+        tpVetroMod.VetroNew.IPAddress = V(0)
+        tpVetroMod.VetroNew.MACAddress = V(2)
+        tpVetroMod.VetroNew.ModelNumber = V(3).Substring(0, 4)
+        tpVetroMod.VetroNew.SerialNumber = V(3).Substring(5)
+        tpVetroMod.VetroNew.MfgDateTime = V(5)
+        tpVetroMod.VetroNew.FirmwareVersion = V(6)
     End Function
 
     Private Sub tmrDisplay_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisplay.Tick
         If Display_F Then
             gboxNewStation.Visible = True
             lblLogicalName.Text = "Vetro Clock"
-            lblSerialNumber.Text = Main.VetroNew.ModelNumber & "-" & Main.VetroNew.SerialNumber
+            lblSerialNumber.Text = tpVetroMod.VetroNew.ModelNumber & "-" & tpVetroMod.VetroNew.SerialNumber
             pBar.Visible = False
             lblSearch.Visible = False
             tmrDisplay.Enabled = False
@@ -169,7 +169,7 @@ Public Class WizNetSearch
     Private Sub WizNetSearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         gboxNewStation.Visible = False
         lblLogicalName.Text = "Vetro Clock"
-        lblSerialNumber.Text = Main.VetroNew.ModelNumber & "-" & Main.VetroNew.SerialNumber
+        lblSerialNumber.Text = tpVetroMod.VetroNew.ModelNumber & "-" & tpVetroMod.VetroNew.SerialNumber
         pBar.Visible = False
         lblSearch.Visible = False
         tmrDisplay.Enabled = False
@@ -191,7 +191,7 @@ Public Class WizNetSearch
         Dim Cmd As String
         Dim Company As String
 
-        My.Settings("TPDataConnectionString") = Main.TPChangeDatabaseDataSource(My.Settings("TPDataConnectionString"), Main.TPDataPath.Database)
+        My.Settings("TPDataConnectionString") = tpRegistryMod.TPChangeDatabaseDataSource(My.Settings("TPDataConnectionString"), tpRegistryMod.TPDataPath.Database)
         SystemAdptr.Connection.ConnectionString = My.Settings("TPDataConnectionString")
 
         thdUDPServer.Start()
@@ -204,12 +204,12 @@ Public Class WizNetSearch
 
             'Set the time to the clock
             Cmd = "44:"
-            Company = Main.VetroNew.CompanyName
+            Company = tpVetroMod.VetroNew.CompanyName
             If Company.Length > 20 Then
                 Company = Company.Substring(0, 20)
             End If
             Company = Company.PadRight(20, " ")
-            Cmd = Cmd & Format(Now, "yyyyMMddHHmm") & "+" & Main.VetroNew.LogicalName.PadRight(20, " ") & "+" & Company & "+" & Main.VetroNew.Password.PadRight(20, " ")
+            Cmd = Cmd & Format(Now, "yyyyMMddHHmm") & "+" & tpVetroMod.VetroNew.LogicalName.PadRight(20, " ") & "+" & Company & "+" & tpVetroMod.VetroNew.Password.PadRight(20, " ")
             If SystemAdptr.GetAMPM Then
                 Cmd = Cmd & "+" & "1"       '12-hr
             Else
@@ -217,7 +217,7 @@ Public Class WizNetSearch
             End If
 
             bytesToSend = Encoding.ASCII.GetBytes(Cmd)
-            VetroUDP.EP.Address = IPAddress.Parse(Main.VetroNew.IPAddress)
+            VetroUDP.EP.Address = IPAddress.Parse(tpVetroMod.VetroNew.IPAddress)
             VetroUDP.EP = New System.Net.IPEndPoint(VetroUDP.EP.Address, 30304)
             VetroUDP.UDPClient.Send(bytesToSend, bytesToSend.Length, VetroUDP.EP)
 
@@ -239,25 +239,25 @@ Public Class WizNetSearch
         If Not TimeOut_F Then
             'Add new record to tbl4520
             Try
-                Main.VetroNew.DateTimeSync_Enabled = True
-                Main.VetroNew.DateTimeSync_Interval = 1
-                Main.VetroNew.Ethernet_Enabled = True
+                tpVetroMod.VetroNew.DateTimeSync_Enabled = True
+                tpVetroMod.VetroNew.DateTimeSync_Interval = 1
+                tpVetroMod.VetroNew.Ethernet_Enabled = True
                 tpVetroMod.TxTime_Enabled = True
                 tpVetroMod.TxTime_Interval = 3600000
-                Main.VetroNew.IPAddress = VetroUDP.EP.Address.ToString
-                StationAdptr.Insert4520Row(Main.VetroNew.LogicalName,
-                                Main.VetroNew.ModelNumber & "-" & Main.VetroNew.SerialNumber,
-                                Main.VetroNew.CompanyName,
-                                Main.VetroNew.MfgDateTime,
-                                Main.VetroNew.FirmwareVersion,
+                tpVetroMod.VetroNew.IPAddress = VetroUDP.EP.Address.ToString
+                StationAdptr.Insert4520Row(tpVetroMod.VetroNew.LogicalName,
+                                tpVetroMod.VetroNew.ModelNumber & "-" & tpVetroMod.VetroNew.SerialNumber,
+                                tpVetroMod.VetroNew.CompanyName,
+                                tpVetroMod.VetroNew.MfgDateTime,
+                                tpVetroMod.VetroNew.FirmwareVersion,
                                 "",
-                                Main.VetroNew.IPAddress,
-                                Main.VetroNew.SubNetMask,
-                                Main.VetroNew.MACAddress,
-                                Main.VetroNew.Password,
-                                Main.VetroNew.DateTimeSync_Enabled,
-                                Main.VetroNew.DateTimeSync_Interval,
-                                Main.VetroNew.Ethernet_Enabled
+                                tpVetroMod.VetroNew.IPAddress,
+                                tpVetroMod.VetroNew.SubNetMask,
+                                tpVetroMod.VetroNew.MACAddress,
+                                tpVetroMod.VetroNew.Password,
+                                tpVetroMod.VetroNew.DateTimeSync_Enabled,
+                                tpVetroMod.VetroNew.DateTimeSync_Interval,
+                                tpVetroMod.VetroNew.Ethernet_Enabled
                                 )
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
