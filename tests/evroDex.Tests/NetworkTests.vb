@@ -1,5 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports evroDex
 
 ''' <summary>
@@ -22,23 +20,14 @@ Public Class NetworkTests
         VetroIndex = 0
         Vetro(0).Connected = True
         tpAsciiFile = Nothing
-        KeepRunning = True
-        VetroUDP.UDPClient = New UdpClient(30304)
-        VetroUDP.EP = New IPEndPoint(IPAddress.Any, 0)
-        Dim server As New Threading.Thread(AddressOf window.ServerThread) With {.IsBackground = True}
-        server.Start()
+        StartClockServer(window)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        KeepRunning = False
-        VetroUDP.UDPClient.Close()
+        StopClockServer()
         clock.Dispose()
         window.Dispose()
     End Sub
-
-    Private Shared Function Clocks() As DataRow
-        Return New dsNetworkTableAdapters.tbl4520TableAdapter().GetDataBySN("4520-000123").Rows(0)
-    End Function
 
     Private Shared Function Punches() As DataTable
         Return New dsTransCalcTableAdapters.tblTransactionsTableAdapter().GetDataByProfileIdxDateRange(1, #1/1/2000#, Now)
@@ -99,8 +88,8 @@ Public Class NetworkTests
                                      End Function)
         Assert.Equal("Lobby", clock.Settings("Name"))
         Assert.Equal("654321", clock.Settings("Password"))
-        Assert.Equal("Lobby", Clocks()("LogicalName"))
-        Assert.Equal("654321", Clocks()("Password"))
+        Assert.Equal("Lobby", ClockRow("4520-000123")("LogicalName"))
+        Assert.Equal("654321", ClockRow("4520-000123")("Password"))
     End Sub
 
     <Fact>
@@ -139,9 +128,9 @@ Public Class NetworkTests
         clock.Settings("Firmware") = "0305"
         clock.Settings("DHCP") = "On"
         ShowAndAct(New DiaProperties, Function(d) Click(d.btnClose))
-        Assert.Equal("Acme Corp", Clocks()("CompanyName"))
-        Assert.Equal("03.05", Clocks()("FirmwareVersion"))
-        Assert.True(CBool(Clocks()("DHCP_Enabled")))
+        Assert.Equal("Acme Corp", ClockRow("4520-000123")("CompanyName"))
+        Assert.Equal("03.05", ClockRow("4520-000123")("FirmwareVersion"))
+        Assert.True(CBool(ClockRow("4520-000123")("DHCP_Enabled")))
     End Sub
 
     <Fact>
@@ -169,8 +158,8 @@ Public Class NetworkTests
                                     d.btnClose.PerformClick()
                                     Return True
                                 End Function)
-        Assert.True(CBool(Clocks()("Sync_Enabled")))
-        Assert.Equal(3, Clocks()("Sync_Interval"))
+        Assert.True(CBool(ClockRow("4520-000123")("Sync_Enabled")))
+        Assert.Equal(3, ClockRow("4520-000123")("Sync_Interval"))
 
         window.GetVetroStations()
         window.SetDateTimeSync()

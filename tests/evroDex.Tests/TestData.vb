@@ -17,6 +17,27 @@ Public Module TestData
         Return root
     End Function
 
+    ''' <summary>The program's two UDP sockets and its clock server, as its start sets them up.</summary>
+    Public Sub StartClockServer(ByVal window As evroDex.frmVetroComm)
+        evroDex.KeepRunning = True
+        evroDex.VetroUDP.UDPClient = New Net.Sockets.UdpClient(30304)
+        evroDex.VetroUDP.EP = New Net.IPEndPoint(Net.IPAddress.Any, 0)
+        evroDex.GlobalUDP.UDPClient = New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Any, 30303))
+        Dim server As New Threading.Thread(AddressOf window.ServerThread) With {.IsBackground = True}
+        server.Start()
+    End Sub
+
+    ''' <summary>A clock's row in tbl4520.</summary>
+    Public Function ClockRow(ByVal serialNumber As String) As DataRow
+        Return New evroDex.dsNetworkTableAdapters.tbl4520TableAdapter().GetDataBySN(serialNumber).Rows(0)
+    End Function
+
+    Public Sub StopClockServer()
+        evroDex.KeepRunning = False
+        evroDex.VetroUDP.UDPClient.Close()
+        evroDex.GlobalUDP.UDPClient.Close()
+    End Sub
+
     ''' <summary>Changes the host program's data, as its own screens would.</summary>
     Public Sub HostSql(ByVal root As String, ByVal sql As String, ByVal ParamArray values() As Object)
         HostData.HostData.Run(root & "tpData.mdb", sql, values)

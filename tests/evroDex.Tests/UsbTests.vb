@@ -16,6 +16,7 @@ Public Class UsbTests
         root = NewDataFolder()
         tpLogin = New tpVetroMod.Login With {.IdxUser = 1}
         Call New dsNetworkTableAdapters.tbl4520TableAdapter().Insert4520Row("Front Door", "4520-000123", "Acme", "", "02.19", "", "127.0.0.2", "255.0.0.0", "123", "123456", False, 1, False)
+        window.GetSystemInformation()
         window.GetVetroStations()
         VetroIndex = 0
         madeMarker = Not IO.File.Exists(drive & "V4520")
