@@ -66,26 +66,23 @@ Public MustInherit Class tpTableAdapter
     ''' The first column of the first row, or Nothing where there is no row or the value is Null.
     ''' </summary>
     Protected Function ScalarQuery(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Using command As SqliteCommand = NewCommand(sql, values)
-            Connection.Open()
-            Try
-                Dim value As Object = command.ExecuteScalar()
-                If IsDBNull(value) Then Return Nothing
-                Return value
-            Finally
-                Connection.Close()
-            End Try
-        End Using
+        Dim value As Object = Run(sql, values, Function(command) command.ExecuteScalar())
+        If IsDBNull(value) Then Return Nothing
+        Return value
     End Function
 
     ''' <summary>
     ''' Runs an INSERT, UPDATE or DELETE and returns the number of rows it touched.
     ''' </summary>
     Protected Function NonQuery(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
+        Return Run(sql, values, Function(command) command.ExecuteNonQuery())
+    End Function
+
+    Private Function Run(Of T)(ByVal sql As String, ByVal values() As Object, ByVal work As Func(Of SqliteCommand, T)) As T
         Using command As SqliteCommand = NewCommand(sql, values)
             Connection.Open()
             Try
-                Return command.ExecuteNonQuery()
+                Return work(command)
             Finally
                 Connection.Close()
             End Try
