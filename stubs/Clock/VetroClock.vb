@@ -160,9 +160,7 @@ Public Class Clock
                     acknowledged.Set()
                     Return Nothing
                 Case "47:"
-                    For i As Integer = Math.Max(0, Punches.Count - CInt(text)) To Punches.Count - 1
-                        Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "0"
-                    Next
+                    MarkLastNew(CInt(text))
                 Case "49:"
                     Return "75:+USERS+" & Users.Count
                 Case "48:"
@@ -181,6 +179,18 @@ Public Class Clock
         Return "80:"
     End Function
 
+    ' A punch line ends ",0" while new and ",1" once sent.
+    Private Sub MarkSent(ByVal i As Integer)
+        Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "1"
+    End Sub
+
+    ' 47: the last count punches are sent again as new.
+    Private Sub MarkLastNew(ByVal count As Integer)
+        For i As Integer = Math.Max(0, Punches.Count - count) To Punches.Count - 1
+            Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "0"
+        Next
+    End Sub
+
     ''' <summary>Each new punch as a 71: record, the next one only after the program's 41:.</summary>
     Private Sub SendNewPunches()
         For i As Integer = 0 To Punches.Count - 1
@@ -190,7 +200,7 @@ Public Class Clock
             Send("71:" & Left(Punches(i), Punches(i).Length - 2), program)
             If Not acknowledged.WaitOne(10000) Then Exit For
             SyncLock gate
-                Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "1"
+                MarkSent(i)
             End SyncLock
             Save()
         Next
@@ -240,10 +250,7 @@ Public Class Clock
                         Case "28:" : Settings("IP") = value
                         Case "29:" : Settings("Mask") = value
                         Case "31:" : Settings("DHCP") = If(value = "Y", "On", "Off")
-                        Case "47:"
-                            For i As Integer = Math.Max(0, Punches.Count - CInt(value)) To Punches.Count - 1
-                                Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "0"
-                            Next
+                        Case "47:" : MarkLastNew(CInt(value))
                     End Select
                 Next
                 IO.File.Delete(file)
@@ -259,7 +266,7 @@ Public Class Clock
             For i As Integer = 0 To Punches.Count - 1
                 If Not Punches(i).EndsWith(",0") Then Continue For
                 sending.Add(Left(Punches(i), Punches(i).Length - 2) & vbCrLf)
-                Punches(i) = Left(Punches(i), Punches(i).Length - 1) & "1"
+                MarkSent(i)
             Next
             If sending.Count > 0 Then IO.File.WriteAllText(IO.Path.Combine(drive, "V" & Serial & "A.TPD"), String.Concat(sending))
         End SyncLock
