@@ -5,7 +5,9 @@ Public Class WizFinish
 
     Private Sub WizFinish_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lblLogicalName.Text = VetroNew.LogicalName
-        lblSerialNumber.Text = VetroNew.ModelNumber & "-" & VetroNew.SerialNumber
+        ' The network search keeps the model and the serial number apart; the standalone page keeps
+        ' the whole serial number.
+        lblSerialNumber.Text = If(VetroNew.Ethernet_Enabled, VetroNew.ModelNumber & "-" & VetroNew.SerialNumber, VetroNew.SerialNumber)
         lblIPAddress.Text = If(VetroNew.Ethernet_Enabled, VetroNew.IPAddress, "Standalone (USB drive)")
     End Sub
 

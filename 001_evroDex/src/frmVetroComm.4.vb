@@ -381,10 +381,10 @@ Partial Public Class frmVetroComm
 
                         strArray = sMessage.Split("+")
 
-                        Ack73_F = True
-                        AckStr &= "73:+"
                         strArray(1) = strArray(1).Replace(Chr(34), "")
                         tpNoTrans = CInt(Val(strArray(1)))
+                        Ack73_F = True
+                        AckStr &= "73:+"
 
                     Case "74:"
                         Dim strArray() As String

@@ -17,10 +17,17 @@ Public Module UserActions
 
     ''' <summary>
     ''' Shows a dialog as the program does; act runs whenever the program is idle until it says it
-    ''' is done (the program's own waits run the message loop, so it is not re-entered).
+    ''' is done (the program's own waits run the message loop, so it is not re-entered). A dialog
+    ''' still open after 30 seconds is closed and fails the test.
     ''' </summary>
     Public Function ShowAndAct(Of T As Form)(ByVal dialog As T, ByVal act As Func(Of T, Boolean)) As DialogResult
-        Dim done, busy As Boolean
+        Dim done, busy, timedOut As Boolean
+        Dim limit As New System.Windows.Forms.Timer With {.Interval = 30000}
+        AddHandler limit.Tick, Sub()
+                                   limit.Stop()
+                                   timedOut = True
+                                   dialog.Close()
+                               End Sub
         Dim answer As EventHandler = Sub()
                                          DismissOpenDialogs()
                                          If done Or busy Or Not dialog.Visible Then Exit Sub
@@ -29,9 +36,13 @@ Public Module UserActions
                                          busy = False
                                      End Sub
         AddHandler Application.Idle, answer
+        limit.Start()
         Try
-            Return dialog.ShowDialog()
+            Dim result As DialogResult = dialog.ShowDialog()
+            Assert.False(timedOut, dialog.GetType().Name & " was still open after 30 seconds.")
+            Return result
         Finally
+            limit.Dispose()
             RemoveHandler Application.Idle, answer
         End Try
     End Function

@@ -50,6 +50,7 @@ Public Class WizardTests
         Assert.Equal("127.0.0.2", ClockRow("4520-000123")("IPAddress"))
         Assert.Equal("Gate", ClockRow("4520-000123")("LogicalName"))
         Assert.True(CBool(ClockRow("4520-000123")("Ethernet_Enabled")))
+        Assert.Equal("4520-000123", FinishPageSerialNumber())
         Assert.Equal("Gate", clock.Settings("Name"))
         Assert.Equal("654321", clock.Settings("Password"))
     End Sub
@@ -78,8 +79,18 @@ Public Class WizardTests
         Assert.Equal(3, clock.Users.Count)
         Assert.Equal("Gate", ClockRow("4520-000123")("LogicalName"))
         Assert.False(CBool(ClockRow("4520-000123")("Ethernet_Enabled")))
+        Assert.Equal("4520-000123", FinishPageSerialNumber())
         Assert.False(IO.File.Exists(drive & "V000123A.TPI"))
     End Sub
+
+    Private Function FinishPageSerialNumber() As String
+        Dim shown As String = Nothing
+        ShowAndAct(New WizFinish, Function(page)
+                                      shown = page.lblSerialNumber.Text
+                                      Return Click(page.btnNext)
+                                  End Function)
+        Return shown
+    End Function
 
     <Fact>
     Public Sub VetroWizardStartsFromTheRegisteredDataWithTheKnownClocks()
