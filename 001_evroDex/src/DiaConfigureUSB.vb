@@ -46,10 +46,10 @@ Public Class DiaConfigureUSB
         ' The label holds a drive root such as E:\, giving E:\V4520; the button is enabled only
         ' after detection.
         Dim strDriveConfig As String = LblUSBDriveLetter.Text & "V4520"
-        Dim file As System.IO.StreamWriter = System.IO.File.CreateText(strDriveConfig)
-        file.WriteLine("Do not delete this file.")
-        file.WriteLine("oo345u8995")
-        file.Close()
+        Using file As System.IO.StreamWriter = System.IO.File.CreateText(strDriveConfig)
+            file.WriteLine("Do not delete this file.")
+            file.WriteLine("oo345u8995")
+        End Using
 
         Call MsgBox("The USB drive has been configured!", MsgBoxStyle.Information)
 

@@ -76,6 +76,7 @@ Public Class DiaDataPath
             Else
                 Dim strPath As String
                 strPath = System.IO.Path.GetDirectoryName(TPDataPath.Database)
+                lblDefaultDataPath.Text = strPath
             End If
             fbdDataPath.SelectedPath = lblDefaultDataPath.Text
         Catch ex As Exception

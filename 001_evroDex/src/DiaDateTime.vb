@@ -54,6 +54,7 @@ Public Class DiaDateTime
         Catch ex As Exception
             MsgBox("The setting the date and time was not successfu. " & vbCrLf & vbCrLf & _
             "Check your network connection and try again.", MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()

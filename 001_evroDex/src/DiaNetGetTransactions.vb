@@ -31,8 +31,9 @@ Public Class DiaNetGetTransactions
 
             If TimeOut_F = True Then
                 MsgBox("Timed Out!", MsgBoxStyle.Exclamation)
-                ' On timeout the form opens with its designer labels and the retrieve button still
-                ' shown.
+                ' On timeout the form opens with its designer labels; there is no count to
+                ' retrieve.
+                Me.btnRetrieve.Visible = False
                 Exit Sub
             End If
 
@@ -61,6 +62,8 @@ Public Class DiaNetGetTransactions
     Private Sub btnRetrieve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRetrieve.Click
         Dim intX As Integer
 
+        ' Not clicked again while this retrieval waits.
+        Me.btnRetrieve.Enabled = False
         ' Maximum is taken before the loop lowers tpNoTrans, so the bar ends full.
         Me.pBar.Maximum = tpNoTrans
         Me.pBar.Visible = True
@@ -106,7 +109,7 @@ Public Class DiaNetGetTransactions
             Next intX
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

@@ -70,15 +70,13 @@ Public Class DiaProduction
         v_SkSerialNumber = CStr(nudSerialNumber.Value).PadLeft(6, "0"c)
         v_WriteString = v_WriteString & "21:" & v_SkSerialNumber & "+"
 
-        v_NowString = Format(Now, "yyyy") & _
-            Format(Now, "MM") & _
-            Format(Now, "dd") & _
-            Format(Now, "HH") & _
-            Format(Now, "mm")
+        ' One reading of the clock, so the parts cannot straddle a minute, hour or day.
+        v_NowString = Format(Now, "yyyyMMddHHmm")
 
         v_WriteString = v_WriteString & "22:" & v_NowString & "+"
-        v_WriteString = v_WriteString & "24:" & txtLogicalName.Text & "+"
-        v_WriteString = v_WriteString & "25:" & txtCompanyName.Text & "+"
+        ' "+" ends a record, so it cannot stand in the names.
+        v_WriteString = v_WriteString & "24:" & txtLogicalName.Text.Replace("+", " ") & "+"
+        v_WriteString = v_WriteString & "25:" & txtCompanyName.Text.Replace("+", " ") & "+"
 
         ' create template for future additions
 

@@ -1,8 +1,8 @@
 Public Class DiaSetAdminPassword
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' IsNumeric alone passes "12345", and MaxLength only caps the length at 6.
-        If Not IsNumeric(txtAdminPassword.Text) Then
+        ' IsNumeric alone passes "12345" and "+1.234", and MaxLength only caps the length at 6.
+        If Not IsNumeric(txtAdminPassword.Text) Or txtAdminPassword.Text Like "*[!0-9]*" Then
             MsgBox("The password must be a 6 digit number.", vbExclamation)
             Exit Sub
         ElseIf txtAdminPassword.Text.Length <> 6 Then
@@ -47,6 +47,7 @@ Public Class DiaSetAdminPassword
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Vetro(VetroIndex).Password = txtAdminPassword.Text

@@ -40,6 +40,7 @@ Public Class DiaSetLogicalName
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Vetro(VetroIndex).LogicalName = TxtStationName.Text

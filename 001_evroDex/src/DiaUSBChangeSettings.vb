@@ -22,7 +22,7 @@ Public Class DiaUSBChangeSettings
         Dim ts As New evroDex.dsNetworkTableAdapters.tbl4520TableAdapter()
         ' The numeric check comes before the length check, so non-numeric input gets its own
         ' message.
-        If Not IsNumeric(txtAdminPassword.Text) Then
+        If Not IsNumeric(txtAdminPassword.Text) Or txtAdminPassword.Text Like "*[!0-9]*" Then
             MsgBox("The password must be all numeric.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
             Exit Sub
         Else
@@ -94,7 +94,8 @@ Public Class DiaUSBChangeSettings
         Dim SG As String
 
         'Assembling contents of file
-        SE = "24:" & Vetro(VetroIndex).LogicalName.PadRight(29, " ") & "+"
+        ' "+" ends a record, so it cannot stand in the name.
+        SE = "24:" & Vetro(VetroIndex).LogicalName.Replace("+", " ").PadRight(29, " ") & "+"
         SE = SE & "27:" & Vetro(VetroIndex).Password.PadRight(29, " ") & "+"
         SG = "Y"
         SE = SE & "99:" & SG.PadRight(29, " ") & "+"

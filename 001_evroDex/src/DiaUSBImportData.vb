@@ -25,6 +25,7 @@ Public Class DiaUSBImportData
                 blOpenDlg = True
                 Dim Dlg As DiaVetroDataImport = New DiaVetroDataImport
                 Dlg.ShowDialog()
+                Dlg.Dispose()
 
             End If
         Else

@@ -36,7 +36,6 @@ Partial Class DiaUSBResetNew
         '
         'btnReset
         '
-        Me.btnReset.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnReset.Location = New System.Drawing.Point(229, 353)
         Me.btnReset.Name = "btnReset"
         Me.btnReset.Size = New System.Drawing.Size(157, 29)

@@ -92,6 +92,8 @@ Public Class DiaVetroDataImport
                     MyNoFilesMsg = False
                     Dim MyResponse As Integer = MsgBox("The following Vetro data file exists without a Setup file?" & vbCrLf & vbCrLf & "   " & DriveLetter & "V" & SerialNumber & "A.TPD" & vbCrLf & vbCrLf & " Do you want to import this file anyway?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
                     If MyResponse = vbYes Then
+                        ' The punches carry this file's own clock name, not one left from the first pass.
+                        MyVetroName = xa.GetNamebySerialNumber("4520-" & SerialNumber)
                         lblSetupMsg.Visible = False
                         lblImportMsg.Visible = True
                         lblClockName.Text = MyVetroName
@@ -114,7 +116,8 @@ Public Class DiaVetroDataImport
             End If
             Me.Close()
 
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
 
@@ -134,7 +137,7 @@ Public Class DiaVetroDataImport
         Dim tmpIndex As Integer
 
         N = "0"
-        If F.Contains("A.TPD") Then
+        If F.IndexOf("A.TPD") >= 7 Then
             tmpIndex = F.IndexOf("A.TPD")
             tmpChar = F.Substring(tmpIndex - 7, 1)
             If tmpChar = "V" Then
@@ -245,6 +248,8 @@ Public Class DiaVetroDataImport
                         TempRow("Status") = tpVetroMod.TPStatus.ClockIn
                         TempRow("TransType") = tpVetroMod.TPTransTypeValue.Keypad
                 End Select
+                ' Snapping, rounding and the on-time check take the punch as an in or an out.
+                ProcType = If(TempRow("Status") = tpVetroMod.TPStatus.ClockOut, tpVetroMod.TPRoundingType.Out, tpVetroMod.TPRoundingType.In)
 
                 If IsDate(TPVLines(2) & " " & TPVLines(3)) Then
                     TransDate = CDate(TPVLines(2) & " " & TPVLines(3))

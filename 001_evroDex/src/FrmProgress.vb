@@ -57,8 +57,7 @@ Public Class FrmProgress
                     rowCount = tblUserData.Rows.Count - 1 - rowStart + 1
                 End If
 
-                ' Header example: rowStart 10 and rowCount 2 give "43:010+02+".
-                msgStr = "43:" + rowStart.ToString.PadLeft(3, "0"c) + "+" + rowCount.ToString.PadLeft(2, "0"c) + "+" 'Construct the base message string
+                msgStr = ""
 
                 For dataRow As Integer = rowStart To rowStart + rowCount - 1
                     With tblUserData.Rows(dataRow)
@@ -66,7 +65,9 @@ Public Class FrmProgress
                             response = MsgBox("The User ID for employee:" & vbCrLf & vbCrLf & .Item("NameDisplay") & vbCrLf & vbCrLf &
                                                 "Is invalid!" & vbCrLf & vbCrLf & "Do you want skip this employee and continue?",
                                                 MsgBoxStyle.Question + MsgBoxStyle.YesNo)
-                            If response = vbNo Then Exit Sub
+                            If response = vbNo Then btnClose.Visible = True : Exit Sub
+                            ' A skipped employee is not counted in the header.
+                            rowCount -= 1
                         Else
                             userID = tblUserData.Rows(dataRow).Item("UserID")
                             userName = tblUserData.Rows(dataRow).Item("NameDisplay")
@@ -92,7 +93,9 @@ Public Class FrmProgress
                                 response = MsgBox("The iButton Number for employee:" & vbCrLf & vbCrLf & .Item("NameDisplay") & vbCrLf & vbCrLf &
                                                     "Is invalid!" & vbCrLf & vbCrLf & "Do you want skip this employee and continue?",
                                                     MsgBoxStyle.Question + MsgBoxStyle.YesNo)
-                                If response = vbNo Then Exit Sub
+                                If response = vbNo Then btnClose.Visible = True : Exit Sub
+                                rowCount -= 1
+                                Continue For
                             End If
                             ' Record layout: enable flag, 4-digit ID, 16-character iButton, and
                             ' the name in quotes padded to 20, ending in "+".
@@ -100,6 +103,8 @@ Public Class FrmProgress
                         End If
                     End With
                 Next
+                ' Header example: rowStart 10 and rowCount 2 give "43:010+02+".
+                msgStr = "43:" + rowStart.ToString.PadLeft(3, "0"c) + "+" + rowCount.ToString.PadLeft(2, "0"c) + "+" + msgStr 'Construct the base message string
 
                 ' Each batch is sent up to five times. Each try waits 10 seconds, which overrides
                 ' the designer's 3000 ms.

@@ -104,14 +104,14 @@ Public Class IPTextBox
     End Sub
 
     Private Sub Quad4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Quad4.KeyPress
-        If e.KeyChar = "." Or e.KeyChar = Microsoft.VisualBasic.ControlChars.Cr Then
+        If e.KeyChar = "." Then
             RaiseEvent IPEntered()
         End If
         If e.KeyChar = Microsoft.VisualBasic.ControlChars.Cr Then
             ' Enter backs up the address first, so a later Escape restores this entered value.
             buIP = Me.IPAddress
             RaiseEvent IPEntered()
-            ' Needs the control to sit on a form, because GoToNextControl uses ParentForm.
+            ' Needs the control to sit in a container, because GoToNextControl uses Parent.
             GoToNextControl()
         End If
         ValidateKeys(e)
@@ -169,9 +169,9 @@ Public Class IPTextBox
             Next
 
             For i = 0 To 3
-                ' An out-of-range part, for example 300, is not copied into sQuad, so the boxes
-                ' are never set from it.
-                If Val(sIPParts(i)) < 0 Or Val(sIPParts(i)) > 255 Then
+                ' An out-of-range part, for example 300, or one that is blank or not a number, is
+                ' not copied into sQuad, so the boxes are never set from it.
+                If Not IsNumeric(sIPParts(i)) OrElse Val(sIPParts(i)) < 0 Or Val(sIPParts(i)) > 255 Then
                     bIsIP = False
                 Else
                     sQuad(i) = sIPParts(i)
@@ -277,15 +277,15 @@ Public Class IPTextBox
 
     Private Sub GoToNextControl()
         Dim nextcontrol As System.Windows.Forms.Control
-        ' Only the form's direct children are searched for the next TabIndex; if none matches,
-        ' focus goes to the form's first control.
-        For Each nextcontrol In Me.ParentForm.Controls
+        ' Only the container's direct children are searched for the next TabIndex; if none
+        ' matches, focus goes to the container's first control.
+        For Each nextcontrol In Me.Parent.Controls
             If nextcontrol.TabIndex = Me.TabIndex + 1 Then
                 nextcontrol.Focus()
                 Exit Sub
             End If
         Next
-        Me.ParentForm.Controls(0).Focus()
+        Me.Parent.Controls(0).Focus()
     End Sub
 
     Private Sub IPTextBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

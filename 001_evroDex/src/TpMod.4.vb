@@ -64,9 +64,9 @@ Partial Module tpMod
 
             End If ' IsPrevHol_F Or
 
-            ' When the second window matches, its amount replaces any DPTtl set by the first
-            ' window.
-            If rowDayPart.Item("Enable2Hol") Then
+            ' When the second window matches on a holiday, its amount replaces any DPTtl set by
+            ' the first window.
+            If (IsPrevHol_F Or IsCurHol_F) AndAlso rowDayPart.Item("Enable2Hol") Then
                 Dim TAmount2 As Integer
                 If isDayPartBetweenINandOut(rowPrev.Item("Status"), CDate(rowPrev.Item("CalcAsTransDate")), rowCur.Item("Status"), CDate(rowCur.Item("CalcAsTransDate")), rowDayPart("Start2Hol"), rowDayPart.Item("End2Hol"), TAmount2, rowDayPart) Then
                     DPTtl = CalcDayPartTotal(rowCur.Item("RegularTime"), TAmount2)

@@ -44,7 +44,9 @@ Public Class WizNetSearch
 
         Catch ex As Exception
             MsgBox(ex.Message)
-
+            ' Nothing was sent, so there is no acknowledgement to wait for.
+            tmrTimeOut.Enabled = False
+            Exit Sub
         End Try
 
         While KeepRunning = True

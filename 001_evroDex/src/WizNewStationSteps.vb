@@ -161,6 +161,8 @@ Public Class WizNewStationSteps
                                 & "If you select 'No' the process will be cancelled.", _
                                     CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle))
                     If k = MsgBoxResult.No Then
+                        objWriter.Close()
+                        Me.DialogResult = Windows.Forms.DialogResult.Cancel
                         Exit Sub
                     End If
 
@@ -188,9 +190,11 @@ Public Class WizNewStationSteps
                             & "Is invalid!" & vbCrLf & vbCrLf _
                             & "Do you want skip this employee and continue?", _
                                 CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle))
-                        ' Answering No ends the whole file. Answering Yes leaves this employee out
-                        ' of the file.
+                        ' Answering No ends the whole file and cancels the wizard. Answering Yes
+                        ' leaves this employee out of the file.
                         If k = MsgBoxResult.No Then
+                            objWriter.Close()
+                            Me.DialogResult = Windows.Forms.DialogResult.Cancel
                             Exit Sub
                         Else
                             Continue For
@@ -251,8 +255,8 @@ Public Class WizNewStationSteps
                 strData = tempRecord.Substring(3)
 
                 Select Case strTag
-                    Case "50"
-                        strMAddr = Trim(strData)
+                    Case "50" ' MAC address
+                        VetroNew.MACAddress = Trim(strData)
                     Case "51" ' serial number
                         strMAddr = Trim(strData)
                         ' A raw value of 4520000123 becomes 4520-000123. This needs at least 10

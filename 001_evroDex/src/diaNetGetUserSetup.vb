@@ -48,6 +48,10 @@ Public Class diaNetGetUserSetup
     End Sub
 
     Private Sub btnRetrieve_Click(sender As Object, e As EventArgs) Handles btnRetrieve.Click
+        ' Not clicked again while this retrieval waits.
+        btnRetrieve.Enabled = False
+        pBar.Value = 0
+        pBar.Visible = True
         lblProgress.Visible = False
         lblUpdating.Visible = True
         lblCount.Visible = True
@@ -69,8 +73,9 @@ Public Class diaNetGetUserSetup
                 VetroUDP.EP = New Net.IPEndPoint(VetroUDP.EP.Address, 30304)
                 VetroUDP.UDPClient.Send(send_buffer, send_buffer.Length, VetroUDP.EP)
 
-                'Try a few times to wait for an ack.
+                'Try a few times to wait for an ack, asking again each time.
                 For j = 1 To 5
+                    If j > 1 Then VetroUDP.UDPClient.Send(send_buffer, send_buffer.Length, VetroUDP.EP)
                     Ack74_F = False
                     TimeOut_F = False
                     tmrAckTimeOut.Interval = 10000
@@ -95,7 +100,7 @@ Public Class diaNetGetUserSetup
                 ' loop.
                 pBar.Value = pBar.Value + 1
 
-                lblCount.Text = CStr(i)
+                lblCount.Text = CStr(i + 1)
                 lblof.Text = "of " & tpNoUsers
             Catch ex As Exception
                 MsgBox(ex.Message)

@@ -59,6 +59,7 @@ Partial Public Class frmVetroComm
   ''' <summary>
   ''' The version is read once, so every step compares against the starting value and all later
   ''' steps run in order. Example: a database at 4.2 gets the 4.3 and 4.35 steps and ends at 4.35.
+  ''' A step that fails ends the upgrade at the version before it.
   ''' </summary>
   Public Sub tpUpdateDatabaseDesign()
 
@@ -83,10 +84,11 @@ Partial Public Class frmVetroComm
         oleConn.Close()
 
       Catch
-
+        ' A failed step leaves the version where it is, so it is tried again at the next start.
+        If oleConn IsNot Nothing Then oleConn.Close()
+        Exit Sub
       End Try
 
-      ' The version is recorded even when the ALTER throws, so a failed step is never retried.
       taSys.SetDBVersion(4.1)
 
     End If
@@ -106,7 +108,8 @@ Partial Public Class frmVetroComm
         oleConn.Close()
 
       Catch ex As Exception
-
+        If oleConn IsNot Nothing Then oleConn.Close()
+        Exit Sub
       End Try
 
       taSys.SetDBVersion(4.2)
@@ -128,7 +131,8 @@ Partial Public Class frmVetroComm
         oleConn.Close()
 
       Catch ex As Exception
-
+        If oleConn IsNot Nothing Then oleConn.Close()
+        Exit Sub
       End Try
 
       taSys.SetDBVersion(4.3)
@@ -150,7 +154,8 @@ Partial Public Class frmVetroComm
         oleConn.Close()
 
       Catch ex As Exception
-
+        If oleConn IsNot Nothing Then oleConn.Close()
+        Exit Sub
       End Try
 
       taSys.SetDBVersion(4.35)

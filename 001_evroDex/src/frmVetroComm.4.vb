@@ -202,6 +202,8 @@ Partial Public Class frmVetroComm
         Dim m As Integer
         Try
             Do While KeepRunning = True
+                ' A message that cannot be handled is dropped; the server goes on with the next.
+                Try
                 Dim bReceive() As Byte
                 Dim n() As Byte
                 bReceive = VetroUDP.UDPClient.Receive(VetroUDP.EP)
@@ -209,7 +211,7 @@ Partial Public Class frmVetroComm
                 Dim sSent As String
 
                 DetermineConnection(VetroUDP.EP.Address.ToString)
-                sSent = sMessage.Substring(0, 3)
+                sSent = Mid(sMessage, 1, 3)
                 Select Case sSent
                     Case "70:"
                         ' GetStatus
@@ -424,6 +426,8 @@ Partial Public Class frmVetroComm
                     Case "99:"
 
                 End Select
+                Catch
+                End Try
             Loop
         Catch
         End Try
@@ -499,6 +503,7 @@ Partial Public Class frmVetroComm
 
                 ta.SetDBVersion("4.1")
             Catch EX As Exception
+                If oleDbConn4 IsNot Nothing Then oleDbConn4.Dispose()
                 ta.SetDBVersion("4.1")
             End Try
         End If
@@ -521,6 +526,7 @@ Partial Public Class frmVetroComm
 
                 ta.SetDBVersion("4.2")
             Catch EX As Exception
+                If oleDbConn4 IsNot Nothing Then oleDbConn4.Dispose()
                 ta.SetDBVersion("4.2")
             End Try
         End If
@@ -544,6 +550,7 @@ Partial Public Class frmVetroComm
 
                 ta.SetDBVersion("4.3")
             Catch EX As Exception
+                If oleDbConn4 IsNot Nothing Then oleDbConn4.Dispose()
                 ta.SetDBVersion("4.3")
             End Try
         End If

@@ -78,7 +78,8 @@ Partial Public Class frmVetroComm
                         Vetro(i).Ethernet_Enabled = .Item("Ethernet_Enabled") ' EE Test variable
                         Vetro(i).ConnCount = 0
 
-                    Catch
+                    Catch ex As Exception
+                        MsgBox(ex.Message)
                     End Try
                 End With
             Next
@@ -215,6 +216,7 @@ Partial Public Class frmVetroComm
                 End If
             Next i
             AppActivate(VetroProcessID)
+            Result = True
         Else
             'Start the process and wait for it to finish
             Try
@@ -222,6 +224,7 @@ Partial Public Class frmVetroComm
                 ' The wait is capped at 65 s. After that the function returns while the wizard
                 ' keeps running.
                 proc.WaitForExit(65000)
+                Result = True
             Catch ex As Exception
                 MsgBox("Failed to launch the Vetro Station Setup Wizard." + vbNewLine + vbNewLine + _
                        "To set up the Vetro stations select Vetro Wizard from the ZalvaRex IV program menu.", MsgBoxStyle.Exclamation)
@@ -517,6 +520,7 @@ Partial Public Class frmVetroComm
                                 writer.Close()
                                 Exit Sub
                             End If
+                            Continue For
                         End If
 
                         'Write the users entry

@@ -168,8 +168,16 @@ Partial Public Class frmVetroComm
 
     End Sub
 
+    ''' <summary>
+    ''' Set while the sync or the transaction poll waits for a clock: the wait runs the message
+    ''' loop, and a tick of either inside it would reset the shared acknowledgement timer.
+    ''' </summary>
+    Private Polling_F As Boolean
+
     Private Sub tmrSync_Tick(sender As System.Object, e As System.EventArgs) Handles tmrSync.Tick
         'Synchronize all stations with the server time.
+        If Polling_F Then Exit Sub
+        Polling_F = True
         Dim taSystem As New dstpDataTableAdapters.tblSystemTableAdapter
 
         Dim sXmit As String
@@ -209,7 +217,8 @@ Partial Public Class frmVetroComm
                     ' Ack80_F and TimeOut_F are both cleared before the send, so a flag left from
                     ' the previous clock cannot end this wait. The wait ends on the
                     ' acknowledgement or after the 5-second timer. DoEvents keeps the message loop
-                    ' running, so other timer ticks and menu clicks can run inside this loop.
+                    ' running, so menu clicks can run inside this loop; Polling_F keeps out the
+                    ' two polling timers.
                     Do While Ack80_F = False And TimeOut_F = False
                         Application.DoEvents()
                     Loop
@@ -230,6 +239,7 @@ Partial Public Class frmVetroComm
                 End Try
             End If
         Next
+        Polling_F = False
 
     End Sub
 
@@ -440,9 +450,9 @@ Partial Public Class frmVetroComm
             If processesByName.Length > 0 Then
                 allProcess = Process.GetProcesses
                 For i = 0 To allProcess.GetUpperBound(0)
-                    If allProcess(i).ProcessName = "evroDex" Then
+                    ' This program's own process is not another copy.
+                    If allProcess(i).ProcessName = "evroDex" AndAlso allProcess(i).Id <> Process.GetCurrentProcess.Id Then
                         P = allProcess(i).Id
-                        MsgBox("Process ID = " & P)
                         If AppRun Then
                             'the application is already running on this computer.
                             MsgBox("The Vetro Data Manager is already running!" & vbCrLf & vbCrLf & "Double click the Vetro Data Manager icon in the Windows task bar.", MsgBoxStyle.Information)
@@ -512,6 +522,8 @@ Partial Public Class frmVetroComm
         '
         'Check that failed transactions are in sync.
         '1.Read failed transactions file.
+        If Polling_F Then Exit Sub
+        Polling_F = True
 
         tpFailedNetTransCount = 0
 
@@ -614,6 +626,7 @@ Partial Public Class frmVetroComm
 
         'Reset the display variable.
         Display_F = True
+        Polling_F = False
 
     End Sub
 

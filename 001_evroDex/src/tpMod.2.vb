@@ -161,8 +161,8 @@ Partial Module tpMod
           Dim bMonthStart As Boolean = True
 
           ' The first week may have begun in an earlier period, so archived totals from its start
-          ' up to the first row are read. PastEndTime receives the archived regular time and seeds
-          ' mmTotTrans for that week.
+          ' up to the first row are read. PastEndTime receives the archived regular time, the next
+          ' three the archived OT1 to OT3, and together they seed mmTotTrans for that week.
           tpGetPastTransData(CalcAsStartDate, CurrTransDate, _
                              PastEndTime, PastRegTimeTot, PastOT1, _
                              PastOT2, rowProfile.Item("idxProfile"), rowProfile.Item("NameCompany"))
@@ -191,7 +191,7 @@ Partial Module tpMod
                 End If
                 CalcAsStartDate += TransStr
 
-                mmTotTrans = PastEndTime
+                mmTotTrans = PastEndTime + PastRegTimeTot + PastOT1 + PastOT2
               End If
 
               TimeMinute = _
@@ -393,9 +393,9 @@ ExitProc:
             RegTime = 0
           End If
         Else
-
-          OT1Value = RegTime
-          RegTime = 0
+          ' Only the part past OT1Hours leaves regular time; the OT2 split below takes its share.
+          OT1Value = Math.Min(RegTime, PosResult((RegTotal + RegTime) - OT1Hours))
+          RegTime = RegTime - OT1Value
         End If
       End If
 
@@ -536,6 +536,7 @@ ExitProc:
             ' RegularTime becomes 480.
             If AllTrue Then
               RegHours = dRowLast.Item("DailyTotal")
+              dRowLast.Item("OT1") = 0 : dRowLast.Item("OT2") = 0 : dRowLast.Item("OT3") = 0
               If RegHours > OT3Hours Then
                 dRowLast.Item("OT3") = RegHours - OT3Hours
                 RegHours = OT3Hours
@@ -562,6 +563,7 @@ ExitProc:
             ' day before the latest.
             If AllTrue Then
               RegHours = dRowNext.Item("DailyTotal")
+              dRowNext.Item("OT1") = 0 : dRowNext.Item("OT2") = 0 : dRowNext.Item("OT3") = 0
               If RegHours > OT3Hours Then
                 dRowNext.Item("OT3") = RegHours - OT3Hours
                 RegHours = OT3Hours
@@ -581,15 +583,18 @@ ExitProc:
             dRowLast = dtTrans.Rows(idxTrans)
             dRowNext = dtTrans.Rows(idxTrans)
 
-            ' The boundary moves one week from the previous boundary, not from this row.
-            CalcAsStartDate = DateAdd(DateInterval.Day, 7, CalcAsStartDate)
+            ' The boundary moves in whole weeks from the previous boundary, past this row, so
+            ' weeks with no rows are skipped.
+            Do
+              CalcAsStartDate = DateAdd(DateInterval.Day, 7, CalcAsStartDate)
+            Loop While CurrTransDate >= CalcAsStartDate
             For x As Integer = 0 To 7
               DayBoolean(x) = False
             Next
 
           End If
 
-          If stata = 0 Or stata = 2 Or stata = 3 Then ' Finished Entering Day
+          If dRow.Item("Status") = 0 Or dRow.Item("Status") = 2 Or dRow.Item("Status") = 3 Then ' Finished Entering Day
             If dRow.Item("DailyTotal") > 0 Then
               ' dRowLast stays the latest day with time and dRowNext the one before it, which both
               ' week-end splits rely on.
@@ -623,22 +628,23 @@ ExitProc:
               AllTrue = False
             End If
           Next
-          If AllTrue Then
-            Dim RegHours As Integer
-            RegHours = dRowLast.Item("DailyTotal")
-            OT1Hours = 10080 'include Full week
-            If rowOT.Item("Rate16thDayEnable") Then
-              OT1Hours = rowOT.Item("Rate16thDayHours")
-            End If
-            OT2Hours = 10080 'include Full week
-            If rowOT.Item("Rate26thDayEnable") Then
-              OT2Hours = rowOT.Item("Rate26thDayHours")
-            End If
-            OT3Hours = 10080 'include Full week
-            If rowOT.Item("Rate36thDayEnable") Then
-              OT3Hours = rowOT.Item("Rate36thDayHours")
-            End If
+          Dim RegHours As Integer
+          OT1Hours = 10080 'include Full week
+          If rowOT.Item("Rate16thDayEnable") Then
+            OT1Hours = rowOT.Item("Rate16thDayHours")
+          End If
+          OT2Hours = 10080 'include Full week
+          If rowOT.Item("Rate26thDayEnable") Then
+            OT2Hours = rowOT.Item("Rate26thDayHours")
+          End If
+          OT3Hours = 10080 'include Full week
+          If rowOT.Item("Rate36thDayEnable") Then
+            OT3Hours = rowOT.Item("Rate36thDayHours")
+          End If
 
+          If AllTrue Then
+            RegHours = dRowLast.Item("DailyTotal")
+            dRowLast.Item("OT1") = 0 : dRowLast.Item("OT2") = 0 : dRowLast.Item("OT3") = 0
             If RegHours > OT3Hours Then
               dRowLast.Item("OT3") = RegHours - OT3Hours
               RegHours = OT3Hours
@@ -652,36 +658,36 @@ ExitProc:
               RegHours = OT1Hours
             End If
             dRowLast.Item("RegularTime") = RegHours
+          End If
 
-            ''''''''''''''''''''' Last two 7th Day
+          ''''''''''''''''''''' Last two 7th Day
 
-            AllTrue = True
-            For x As Integer = 0 To 5
-              If Not DayBoolean(x) Then
-                AllTrue = False
-              End If
-            Next
+          AllTrue = True
+          For x As Integer = 0 To 5
+            If Not DayBoolean(x) Then
+              AllTrue = False
+            End If
+          Next
 
-            If AllTrue Then
-              RegHours = dRowNext.Item("DailyTotal")
+          If AllTrue Then
+            RegHours = dRowNext.Item("DailyTotal")
+            dRowNext.Item("OT1") = 0 : dRowNext.Item("OT2") = 0 : dRowNext.Item("OT3") = 0
 
-              If RegHours > OT3Hours Then
-                dRowNext.Item("OT3") = RegHours - OT3Hours
-                RegHours = OT3Hours
-              End If
-              If RegHours > OT2Hours Then
-                dRowNext.Item("OT2") = RegHours - OT2Hours
-                RegHours = OT2Hours
-              End If
-              If RegHours > OT1Hours Then
-                dRowNext.Item("OT1") = RegHours - OT1Hours
-                RegHours = OT1Hours
-              End If
-
-              dRowNext.Item("RegularTime") = RegHours
+            If RegHours > OT3Hours Then
+              dRowNext.Item("OT3") = RegHours - OT3Hours
+              RegHours = OT3Hours
+            End If
+            If RegHours > OT2Hours Then
+              dRowNext.Item("OT2") = RegHours - OT2Hours
+              RegHours = OT2Hours
+            End If
+            If RegHours > OT1Hours Then
+              dRowNext.Item("OT1") = RegHours - OT1Hours
+              RegHours = OT1Hours
             End If
 
-          End If ' END If Last Week Incomplete
+            dRowNext.Item("RegularTime") = RegHours
+          End If
 
         End If
 

@@ -94,8 +94,9 @@ Partial Module tpMod
             If blnAllDaysComplete Then
               ' rowLast still points to the last counted row of the closed week, because it is
               ' updated only after this block. Its whole DailyTotal is split again, which replaces
-              ' its RegularTime.
+              ' its RegularTime and the overtime the daily split gave it.
               intTotalMinutes = rowLast.Item("DailyTotal")
+              rowLast.Item("OT1") = 0 : rowLast.Item("OT2") = 0 : rowLast.Item("OT3") = 0
 
               ' Limits are in minutes, and 10080 is a full week. The names are crossed: the Rate1
               ' 7th-day hours feed intRate3DayLimit and OT1.
@@ -132,9 +133,11 @@ Partial Module tpMod
             rowWeekStart = dtTrans.Rows(intRowIndex)
             rowPrev = dtTrans.Rows(intRowIndex)
 
-            ' Moves the boundary by exactly one week. The current row is then counted in the new
-            ' week below.
-            dteCurrDate = DateAdd(DateInterval.Day, 7, dteCurrDate)
+            ' Moves the boundary in whole weeks, past the current row, so weeks with no rows are
+            ' skipped. The current row is then counted in the new week below.
+            Do
+              dteCurrDate = DateAdd(DateInterval.Day, 7, dteCurrDate)
+            Loop While dteCurr >= dteCurrDate
 
             ' Initialize all days in the business-day array to false.
             For intBusinessDayIndex As Int32 = 0 To 7
@@ -177,6 +180,7 @@ Partial Module tpMod
           ' Only calculate OT if the week is complete.
           If blnAllDaysComplete Then
             intTotalMinutes = rowLast.Item("DailyTotal")
+            rowLast.Item("OT1") = 0 : rowLast.Item("OT2") = 0 : rowLast.Item("OT3") = 0
 
             intRate3DayLimit = 10080 '10080 = 7 days, 24 hour periods.  If RateXDay is disabled, then it shouldn't have an affect.
             If rowOT.Item("Rate17thDayEnable") Then intRate3DayLimit = rowOT.Item("Rate17thDayHours")

@@ -161,10 +161,11 @@ Module tpRegistryMod
                     TmpStr2 = TmpStr2 & TmpStr(x)
                     ' "Software" always exists under HKEY_CURRENT_USER, so it is never created.
                     If TmpStr2 <> "Software" Then
+                        If TmpKey IsNot Nothing Then TmpKey.Close()
                         TmpKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(TmpStr2, True)
                         If TmpKey Is Nothing Then
                             TmpKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(objLastPath, True)
-                            TmpKey.CreateSubKey(TmpStr(x))
+                            TmpKey.CreateSubKey(TmpStr(x)).Close()
                         End If
                     End If
                     objLastPath = TmpStr2
@@ -216,6 +217,7 @@ Module tpRegistryMod
                 .Drive = ""
                 .Root = ""
                 .UNC = ""
+                tmpKey.Close()
                 Return True
             End If
         End With
@@ -245,7 +247,8 @@ Module tpRegistryMod
 
     Public Function TPTrimNull(ByVal inStr As String) As String
         inStr = Trim(inStr)
-        ' Removes CR and LF anywhere in the string, not only at the ends.
+        ' Removes CR, LF and the terminating null anywhere in the string, not only at the ends.
+        inStr = inStr.Replace(Chr(0), "")
         inStr = inStr.Replace(Chr(13) & Chr(10), "")
         inStr = inStr.Replace(Chr(13), "")
         inStr = inStr.Replace(Chr(10), "")
@@ -301,17 +304,20 @@ Module tpUtilityMod
             Next
             objWriter.Close()
         Catch ex As Exception
+            tpWriteFile = False
         End Try
     End Function
 
     Public Function tpReadFile(ByVal FileName As String) As String
 
         Try
-            Dim reader As New StreamReader(FileName, System.Text.Encoding.UTF7)
+            ' The same code page that tpWriteFile writes in.
+            Dim reader As New StreamReader(FileName, System.Text.Encoding.Default)
             Try
                 tpReadFile = reader.ReadToEnd()
                 reader.Close()
             Catch
+                reader.Close()
                 MsgBox("Error Reading: " & FileName, MsgBoxStyle.Critical)
                 tpReadFile = ""
             End Try

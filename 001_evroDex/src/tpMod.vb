@@ -248,7 +248,7 @@ Partial Module tpMod
                     rowClData.Item("DailyTotal") = TodayTotal
                     rowClData.Item("RegularTime") += RegularTimeTmp
                 Case tpBririniaMod.TPStatus.PlusTime
-                    If rowClData.Item("DailyTotal") = TPTotalContants.Exception Then
+                    If TodayTotal = TPTotalContants.Exception Then
                         rowClData.Item("DailyTotal") = TPTotalContants.Exception
                     Else
                         rowClData.Item("DailyTotal") = TPTotalContants.Blank

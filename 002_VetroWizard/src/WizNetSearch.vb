@@ -27,6 +27,9 @@ Public Class WizNetSearch
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Try
+            ' A search again lets go of the last search's ports first.
+            If GlobalUDP.UDPClient IsNot Nothing Then GlobalUDP.UDPClient.Close()
+            If VetroUDP.UDPClient IsNot Nothing Then VetroUDP.UDPClient.Close()
             GlobalUDP.UDPClient = New UdpClient
             GlobalUDP.EP = New IPEndPoint(IPAddress.Parse(My.Settings.DiscoveryAddress), 30303)
 
@@ -127,7 +130,6 @@ Public Class WizNetSearch
                 End If
             End If
 
-            FoundVetro.UDPClient.BeginReceive(AddressOf ReceiveCallBack, FoundVetro)
         Catch ex As Exception
         End Try
     End Function
@@ -194,6 +196,8 @@ Public Class WizNetSearch
         My.Settings("TPDataConnectionString") = tpRegistryMod.TPChangeDatabaseDataSource(My.Settings("TPDataConnectionString"), tpRegistryMod.TPDataPath.Database)
         SystemAdptr.Connection.ConnectionString = My.Settings("TPDataConnectionString")
 
+        ' A thread that has run cannot be started again.
+        thdUDPServer = New System.Threading.Thread(AddressOf ServerThread)
         thdUDPServer.Start()
         Thread.Sleep(250)
         Ack_F = False

@@ -192,9 +192,10 @@ Public Class WizNewStationSteps
                     If IsDBNull(.Item("UserID")) Then
                         MsgResult = MsgBox("The User ID for employee:" & vbCrLf & vbCrLf & .Item("NameDisplay") & vbCrLf & vbCrLf & "Is invalid!" & vbCrLf & vbCrLf & "Do you want skip this employee and continue?" & vbCrLf & vbCrLf & "If you select 'No' the process will be cancelled.", vbQuestion + vbYesNo)
                         ' 7 is the No answer. Leaving here leaves V000000.TPS with only the rows
-                        ' already written and no 99:Y line.
+                        ' already written and no 99:Y line, and the wizard is cancelled.
                         If MsgResult = 7 Then
                             F.Close()
+                            Me.DialogResult = Windows.Forms.DialogResult.Cancel
                             Exit Sub    ' this cancels the whole process
                         End If
                     Else
@@ -230,6 +231,7 @@ Public Class WizNewStationSteps
                                 MsgResult = MsgBox("The iButton Number for employee:" & vbCrLf & vbCrLf & .Item("NameDisplay") & vbCrLf & vbCrLf & "Is invalid!" & vbCrLf & vbCrLf & "Do you want skip this employee and continue?", vbQuestion + vbYesNo)
                                 If MsgResult = 7 Then
                                     F.Close()
+                                    Me.DialogResult = Windows.Forms.DialogResult.Cancel
                                     Exit Sub    ' this cancels the whole process
                                 End If
                                 Continue For    ' skip this employee
