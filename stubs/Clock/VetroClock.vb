@@ -258,7 +258,7 @@ Public Class Clock
 
             Dim made As String = Date.Parse(Settings("Made")).ToString("yyyyMMddHHmm")
             IO.File.WriteAllText(IO.Path.Combine(drive, "V" & Serial & "A.TPI"),
-                                 String.Join(vbCrLf, {"50:VETRO", "51:4520" & Serial, "52:" & made, "53:" & Settings("Firmware"), "54:" & Settings("Name"),
+                                 String.Join(vbCrLf, {"50:" & Settings("MAC"), "51:4520" & Serial, "52:" & made, "53:" & Settings("Firmware"), "54:" & Settings("Name"),
                                                      "55:" & Settings("Company"), "56:", "57:" & Settings("Password")}) & vbCrLf)
             IO.File.WriteAllText(IO.Path.Combine(drive, "V" & Serial & "A.TPS"),
                                  String.Concat(Users.Select(Function(u) String.Join(",", u.Split(New Char() {","c}, 4).Take(3)) & ",""" & u.Split(New Char() {","c}, 4)(3) & """" & vbCrLf)))

@@ -59,6 +59,10 @@ Public Class NetworkTests
         WaitFor(Function() clock.Punches.All(Function(p) p.EndsWith(",1")))
         Assert.All(clock.Punches, Sub(p) Assert.EndsWith(",1", p))
 
+        ' A datagram too short to hold a message code does not stop the clock server.
+        Using stray As New Net.Sockets.UdpClient
+            stray.Send({55}, 1, "127.0.0.1", 30304)
+        End Using
         clock.LastHours = Nothing
         clock.Punch(1, True, False, Now)
         WaitFor(Function() clock.LastHours IsNot Nothing)
@@ -107,13 +111,17 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub UserSetupGoesToTheClockAndComesBack()
+        ' Carl's iButton number is malformed: he is skipped (the message's default answer) and
+        ' not sent.
+        HostSql(root, "UPDATE tblProfile SET iButton = ? WHERE UserID = ?", "12345", 2)
         ShowAndAct(New FrmProgress, Function(d)
                                  If Not d.lblStatus.Text.Contains("successfully") Then Return False
                                  d.btnClose.PerformClick()
                                  Return True
                              End Function)
-        Assert.Equal(3, clock.Users.Count)
+        Assert.Equal(2, clock.Users.Count)
         Assert.Equal("1,0001,010000012A3B4CE5,Ann Baker", clock.Users(0))
+        Assert.Equal("0,0007,0000000000000000,Eve Frank", clock.Users(1))
 
         ' An iButton changed at the clock reaches the employee's profile.
         clock.Users(0) = "1,0001,01FFFFFF123456E5,Ann Baker"

@@ -51,6 +51,16 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub DataFolderDialogStartsAtTheDataInUse()
+        Dim shown As String = Nothing
+        ShowAndAct(New DiaDataPath, Function(d)
+                                        shown = d.lblDefaultDataPath.Text
+                                        Return Click(d.btnCancel)
+                                    End Function)
+        Assert.Equal(IO.Path.GetDirectoryName(TPDataPath.Database), shown)
+    End Sub
+
+    <Fact>
     Public Sub OnlyTheEvaluationSerialPassesTheLicenceCheck()
         Assert.True(window.GetSystemInformation())
         Assert.Equal(300, tpBririniaMod.TPTimeBeforeAutoLunch)

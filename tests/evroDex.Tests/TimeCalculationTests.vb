@@ -84,6 +84,44 @@ Public Class TimeCalculationTests
     End Sub
 
     <Fact>
+    Public Sub WeeklyOvertimeSplitsOneDayAcrossBothTiers()
+        ' 480 minutes a day: Thursday ends the week's first 1920, and Friday's 480 run past both
+        ' the 2000 and the 2200 limit.
+        HostSql(root, "UPDATE tblCompany SET Rate1DayEnable = 0, Rate1WeekHours = ?, Rate2WeekEnable = 1, Rate2WeekHours = ?", 2000, 2200)
+        Dim rows As DataTable = Nothing
+        For day As Integer = 5 To 9
+            rows = Punch("1,0001,2026-01-" & day.ToString("00") & ",08:00", "0,0001,2026-01-" & day.ToString("00") & ",16:30")
+        Next
+        Assert.Equal({80, 200, 200}, {rows.Rows(0)("RegularTime"), rows.Rows(0)("OT1"), rows.Rows(0)("OT2")})
+    End Sub
+
+    ''' <summary>Ann works a Monday, then nothing for two weeks, then each of the days given.</summary>
+    Private Shared Function WeekAfterAGap(ByVal firstDay As Integer, ByVal lastDayOut As String) As DataTable
+        Punch("1,0001,2025-12-15,08:00", "0,0001,2025-12-15,16:30")
+        For day As Integer = firstDay To 9
+            Punch("1,0001,2026-01-" & day.ToString("00") & ",08:00", "0,0001,2026-01-" & day.ToString("00") & ",16:30")
+        Next
+        Return Punch("1,0001,2026-01-10,08:00", "0,0001,2026-01-10," & lastDayOut)
+    End Function
+
+    <Fact>
+    Public Sub SixthDayCountsTheWeekAfterWeeksWithoutPunches()
+        ' Monday to Saturday: the 6th day is all overtime.
+        HostSql(root, "UPDATE tblCompany SET Rate1WeekEnable = 0, Rate16thDayEnable = 1, Rate16thDayHours = 0")
+        Dim rows As DataTable = WeekAfterAGap(5, "16:30")
+        Assert.Equal({0, 480}, {rows.Rows(0)("RegularTime"), rows.Rows(0)("OT1")})
+    End Sub
+
+    <Fact>
+    Public Sub SeventhDaySplitReplacesTheDailyOne()
+        ' Sunday to Saturday, 600 minutes on Saturday: past the daily 480 but not the 7th day's
+        ' 720, so the 7th-day rule leaves the whole day regular.
+        HostSql(root, "UPDATE tblCompany SET Rate1WeekEnable = 0, Rate17thDayEnable = 1, Rate17thDayHours = 720")
+        Dim rows As DataTable = WeekAfterAGap(4, "18:30")
+        Assert.Equal({600, 0}, {rows.Rows(0)("RegularTime"), rows.Rows(0)("OT1")})
+    End Sub
+
+    <Fact>
     Public Sub PunchIsRoundedToTheCompanysMinutes()
         HostSql(root, "UPDATE tblCompany SET RoundingType = ?, RoundingMinutes = ?", 1, 15)
         Dim rows As DataTable = Punch("1,0001,2026-01-05,08:07", "0,0001,2026-01-05,16:53")

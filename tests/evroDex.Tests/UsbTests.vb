@@ -49,6 +49,26 @@ Public Class UsbTests
     End Sub
 
     <Fact>
+    Public Sub ResetNewWaitsForTheDriveThenWritesTheCount()
+        Dim tries As Integer
+        Dim result As DialogResult = ShowAndAct(New DiaUSBResetNew, Function(d)
+                                                                        tries += 1
+                                                                        If tries = 1 Then
+                                                                            ' No drive: the dialog stays open for another try.
+                                                                            IO.File.Move(drive & "V4520", root & "V4520")
+                                                                            d.btnReset.PerformClick()
+                                                                            IO.File.Move(root & "V4520", drive & "V4520")
+                                                                            Return False
+                                                                        End If
+                                                                        d.nudNoTrans.Value = 3
+                                                                        Return Click(d.btnReset)
+                                                                    End Function)
+        Assert.Equal(2, tries)
+        Assert.Equal(DialogResult.OK, result)
+        Assert.StartsWith("47:00003", IO.File.ReadAllLines(drive & "V000123.TPI")(0))
+    End Sub
+
+    <Fact>
     Public Sub PunchFileIsImportedWithTotalsAndArchived()
         Dim file As String = root & "V000123A.TPD"
         ' The unknown user 0099 is reported and left out; the rest is imported.

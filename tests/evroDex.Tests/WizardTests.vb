@@ -79,6 +79,7 @@ Public Class WizardTests
         Assert.Equal(3, clock.Users.Count)
         Assert.Equal("Gate", ClockRow("4520-000123")("LogicalName"))
         Assert.False(CBool(ClockRow("4520-000123")("Ethernet_Enabled")))
+        Assert.Equal(clock.Settings("MAC"), ClockRow("4520-000123")("MACaddress"))
         Assert.Equal("4520-000123", FinishPageSerialNumber())
         Assert.False(IO.File.Exists(drive & "V000123A.TPI"))
     End Sub
