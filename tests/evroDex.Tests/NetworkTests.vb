@@ -80,6 +80,22 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub SetClockNameAndPassword()
+        ' What cannot be sent to the clock is not saved either.
+        Vetro(0).IPAddress = "no address"
+        ShowAndAct(New DiaSetLogicalName, Function(d)
+                                       d.TxtStationName.Text = "Lobby"
+                                       d.OK_Button.PerformClick()
+                                       Return Click(d.Cancel_Button)
+                                   End Function)
+        ShowAndAct(New DiaSetAdminPassword, Function(d)
+                                         d.txtAdminPassword.Text = "654321"
+                                         d.OK_Button.PerformClick()
+                                         Return Click(d.Cancel_Button)
+                                     End Function)
+        Assert.Equal("Front Door", ClockRow("4520-000123")("LogicalName"))
+        Assert.Equal("123456", ClockRow("4520-000123")("Password"))
+        Vetro(0).IPAddress = "127.0.0.2"
+
         ShowAndAct(New DiaSetLogicalName, Function(d)
                                        d.TxtStationName.Text = "Lobby"
                                        d.OK_Button.PerformClick()

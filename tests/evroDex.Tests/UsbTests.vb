@@ -71,14 +71,17 @@ Public Class UsbTests
     <Fact>
     Public Sub PunchFileIsImportedWithTotalsAndArchived()
         Dim file As String = root & "V000123A.TPD"
-        ' The unknown user 0099 is reported and left out; the rest is imported.
-        IO.File.WriteAllText(file, "1,0001,2026-01-05,08:00" & vbCrLf & "1,0099,2026-01-05,08:05" & vbCrLf & "0,0001,2026-01-05,17:00" & vbCrLf & "3,0002,2026-01-05,09:00" & vbCrLf)
+        ' The unknown user 0099 is reported and left out; the rest is imported. The company rounds
+        ' to its favour: the clock-out at 16:53 counts as 16:45.
+        HostSql(root, "UPDATE tblCompany SET RoundingType = ?, RoundingMinutes = ?", 2, 15)
+        IO.File.WriteAllText(file, "1,0001,2026-01-05,08:00" & vbCrLf & "1,0099,2026-01-05,08:05" & vbCrLf & "0,0001,2026-01-05,16:53" & vbCrLf & "3,0002,2026-01-05,09:00" & vbCrLf)
         Dim imported As Boolean
         Dismissing(Sub() imported = New DiaVetroDataImport().tpReadVetroDataFile(file, "Front Door"))
         Assert.True(imported)
         Dim ann As DataTable = New dsTransCalcTableAdapters.tblTransactionsTableAdapter().GetDataByProfileIdxDateRange(1, #1/5/2026#, #1/6/2026#)
         Assert.Equal(2, ann.Rows.Count)
-        Assert.Equal(510, ann.Rows(0)("TransTotal"))
+        Assert.Equal(#1/5/2026 4:45:00 PM#, ann.Rows(0)("CalcAsTransDate"))
+        Assert.Equal(495, ann.Rows(0)("TransTotal"))
         Assert.Equal("Front Door", ann.Rows(0)("StationName"))
         Dim carl As DataTable = New dsTransCalcTableAdapters.tblTransactionsTableAdapter().GetDataByProfileIdxDateRange(2, #1/5/2026#, #1/6/2026#)
         Assert.Equal(CInt(TPTransTypeValue.iButton), carl.Rows(0)("TransType"))
