@@ -95,6 +95,17 @@ Public Class TimeCalculationTests
         Assert.Equal({80, 200, 200}, {rows.Rows(0)("RegularTime"), rows.Rows(0)("OT1"), rows.Rows(0)("OT2")})
     End Sub
 
+    <Fact>
+    Public Sub MonthlyPeriodsFirstWeekCountsTheArchivedOvertime()
+        ' The week from Sunday 28 December lies partly in December's closed period: 2400 regular
+        ' and 120 overtime minutes there. Thursday's 480 take the week from 2520 to 3000.
+        HostSql(root, "UPDATE tblCompany SET PayCycle = ?, Rate1DayEnable = 0, Rate2WeekEnable = 1, Rate2WeekHours = ?", "Monthly", 2600)
+        Dim archive As String = HostData.HostData.CreateDataFolder(root & "Acme Manufacturing/2025-12-01 to 2025-12-31")
+        HostData.HostData.Run(archive & "tpData.mdb", "INSERT INTO tblTransactions (idxTransaction, ptrProfile, Status, CalcAsTransDate, DailyTotal, RegularTime, OT1Total, OT2Total, OT3Total) VALUES (1, 1, 0, ?, 1200, 1200, 0, 0, 0), (2, 1, 0, ?, 1320, 1200, 120, 0, 0)", #12/29/2025 11:00:00 PM#, #12/30/2025 11:00:00 PM#)
+        Dim rows As DataTable = Punch("1,0001,2026-01-01,08:00", "0,0001,2026-01-01,16:30")
+        Assert.Equal({0, 80, 400}, {rows.Rows(0)("RegularTime"), rows.Rows(0)("OT1"), rows.Rows(0)("OT2")})
+    End Sub
+
     ''' <summary>Ann works a Monday, then nothing for two weeks, then each of the days given.</summary>
     Private Shared Function WeekAfterAGap(ByVal firstDay As Integer, ByVal lastDayOut As String) As DataTable
         Punch("1,0001,2025-12-15,08:00", "0,0001,2025-12-15,16:30")
