@@ -1,7 +1,7 @@
 -- tpData.mdb: companies, shifts, holidays, employee profiles, punches and totals, kept by the
 -- time-and-attendance program this one is an add-on to. SQLite stands in for the Access (Jet)
 -- file. Holds the columns the code reads, including those the given ALTER steps in
--- frmVetroComm.3.vb add; the version row is at the newest version those steps know (4.35).
+-- frmVetroComm.DatabaseDesign.vb add; the version row is at the newest version those steps know (4.35).
 -- Times of day are stored on 1899-12-30, as Access stores them.
 CREATE TABLE tblSystem (
   [idxSystem] INT PRIMARY KEY,

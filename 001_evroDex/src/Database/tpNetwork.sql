@@ -1,5 +1,5 @@
 -- tpNetwork.mdb: the clocks the Data Manager knows. SQLite stands in for the Access (Jet) file.
--- Holds every column of the given CREATE/ALTER steps in frmVetroComm.4.vb; the version row is at
+-- Holds every column of the given CREATE/ALTER steps in frmVetroComm.Server.vb; the version row is at
 -- the newest version those steps know, so they have nothing left to do.
 CREATE TABLE tbl4520 (
   [PKey] INTEGER PRIMARY KEY AUTOINCREMENT,
