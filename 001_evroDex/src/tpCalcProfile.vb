@@ -169,7 +169,7 @@ Partial Module tpMod
     ''' or before the start runs past midnight); TAmount is then the window's minutes.
     ''' </summary>
     Public Function isDayPartBetweenINandOut(ByVal PreStatus As Integer, ByVal PreDate As Date, ByVal CurStatus As Integer, ByVal CurDate As Date, ByVal BTime As Date, ByVal ETime As Date, ByRef TAmount As Integer, ByVal rowDayPart As DataRow) As Boolean
-        If PreStatus <> 1 Or CurStatus <> 0 Then Return False
+        If PreStatus <> TPStatus.ClockIn Or CurStatus <> TPStatus.ClockOut Then Return False
         Dim windowStart As Date = PreDate.Date + BTime.TimeOfDay
         If windowStart < PreDate Then windowStart = windowStart.AddDays(1)
         Dim windowEnd As Date = windowStart.Date + ETime.TimeOfDay

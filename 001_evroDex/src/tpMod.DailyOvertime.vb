@@ -151,18 +151,18 @@ Partial Module tpMod
           rowPrev = rowCurr
           mintStatus = rowCurr.Item("Status")
 
-          If mintStatus = 0 Or mintStatus = 2 Or mintStatus = 3 Then
+          If mintStatus = TPStatus.ClockOut Or mintStatus = TPStatus.PlusTime Or mintStatus = TPStatus.MinusTime Then
             If rowCurr.Item("DailyTotal") > 0 Then
-              ' An exception or blank entry sets the -1000001 marker. After that, no later row in
+              ' An exception or blank entry sets the Exception marker. After that, no later row in
               ' the same week marks a day, so any day not yet marked leaves the week incomplete.
-              If (rowCurr.Item("TransTotal") <> tpVetroMod.TPTotalContants.Exception And rowCurr.Item("TransTotal") <> tpVetroMod.TPTotalContants.Blank) And intRegularTimeLimit <> -1000001 Then
+              If (rowCurr.Item("TransTotal") <> tpVetroMod.TPTotalContants.Exception And rowCurr.Item("TransTotal") <> tpVetroMod.TPTotalContants.Blank) And intRegularTimeLimit <> tpVetroMod.TPTotalContants.Exception Then
                 intRegularTimeLimit += rowCurr.Item("RegularTime")
                 arrBusinessDays(intCurrDayOfWeek) = True
               Else
-                intRegularTimeLimit = -1000001
+                intRegularTimeLimit = tpVetroMod.TPTotalContants.Exception
               End If
             End If
-            ' rowLast follows only rows with status 0, 2 or 3, including rows with no minutes.
+            ' rowLast follows only rows with status ClockOut, PlusTime or MinusTime, including rows with no minutes.
             rowLast = rowCurr
           End If
 
@@ -170,7 +170,7 @@ Partial Module tpMod
 
         ' Handles the final week, since no later row crosses its boundary. mintStatus holds the
         ' last row's status, so this runs only when that row is a counted one.
-        If mintStatus = 0 Or mintStatus = 2 Or mintStatus = 3 Then
+        If mintStatus = TPStatus.ClockOut Or mintStatus = TPStatus.PlusTime Or mintStatus = TPStatus.MinusTime Then
           ' Check to see if all the days of the Work Week have at least one transaction (aka "complete").
           blnAllDaysComplete = True
           For intBusinessDayIndex As Int32 = 0 To 6

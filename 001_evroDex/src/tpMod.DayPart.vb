@@ -117,11 +117,11 @@ Partial Module tpMod
         If DateDiff(DateInterval.Minute, CDate(BTime), CDate(CV)) >= 0 And DateDiff(DateInterval.Minute, CV, ETime) >= 0 Then
             ' Status 1 counts from the punch to the window end, and Status 0 counts from the
             ' window start to the punch. Any other status returns False with TAmount 0.
-            If Status = 1 Then
+            If Status = TPStatus.ClockIn Then
                 TAmount = DateDiff(DateInterval.Minute, CV, ETime)
                 isBetweenTime = True
                 Exit Function
-            ElseIf Status = 0 Then
+            ElseIf Status = TPStatus.ClockOut Then
                 TAmount = DateDiff(DateInterval.Minute, CDate(BTime), CDate(CV))
                 isBetweenTime = True
                 Exit Function
@@ -131,7 +131,7 @@ Partial Module tpMod
     Public Function isINandOUTwithinDayPart(ByVal PreStatus As Integer, ByVal PreDate As Date, ByVal CurStatus As Integer, ByVal CurDate As Date, ByVal BTime As Date, ByVal ETime As Date, ByRef TAmount As Integer) As Boolean
         isINandOUTwithinDayPart = False
         ' Only an IN (1) followed by an OUT (0) is considered.
-        If PreStatus = 1 And CurStatus = 0 Then
+        If PreStatus = TPStatus.ClockIn And CurStatus = TPStatus.ClockOut Then
             If CDate(PreDate.Date) = CDate(CurDate.Date) Then
                 'beginDate = endDate
 

@@ -594,7 +594,7 @@ ExitProc:
 
           End If
 
-          If dRow.Item("Status") = 0 Or dRow.Item("Status") = 2 Or dRow.Item("Status") = 3 Then ' Finished Entering Day
+          If dRow.Item("Status") = TPStatus.ClockOut Or dRow.Item("Status") = TPStatus.PlusTime Or dRow.Item("Status") = TPStatus.MinusTime Then ' Finished Entering Day
             If dRow.Item("DailyTotal") > 0 Then
               ' dRowLast stays the latest day with time and dRowNext the one before it, which both
               ' week-end splits rely on.
