@@ -333,9 +333,6 @@ Partial Public Class frmVetroComm
                         End If
 
                     Case "71:"
-                        Dim strArray() As String
-
-                        strArray = sMessage.Split(",")
                         RecordVetroTransaction(sMessage)
 
                         n = System.Text.Encoding.ASCII.GetBytes("41:")

@@ -346,7 +346,6 @@ Partial Public Class frmVetroComm
     Private Sub mnuRemove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRemove.Click
 
         Dim Result As Int32
-        Dim ErrFlag As Boolean
 
         'Remove the current Vetro clocks configuration from the database (tb4520)
         Result = MsgBox("Are you sure you want to remove the Vetro time clock: " + Vetro(VetroIndex).LogicalName + " ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
@@ -437,7 +436,6 @@ Partial Public Class frmVetroComm
         Dim InputBuff As String
         Dim ID As Integer
         Dim Name As String
-        Dim s As String
         Dim UserStatus As String
         Dim Result As Int32
 
@@ -673,7 +671,6 @@ Partial Public Class frmVetroComm
     Private Sub mnuChangeSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuChangeSettings.Click
 
         Dim ChangeSettings As DiaUSBChangeSettings
-        Dim X As System.Windows.Forms.DialogResult
 
         ChangeSettings = New DiaUSBChangeSettings
         ChangeSettings.ShowDialog()

@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Imports System.Data.SqlClient
 Partial Module tpMod
 
-#Region "5:GPRDayPart"
+#Region "GPRDayPart"
 
     'check if a given date is matched with a given time
     ' so the transdate plus a given time is between a given begin - end time

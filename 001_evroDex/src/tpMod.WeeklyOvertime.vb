@@ -14,11 +14,10 @@ Partial Module tpMod
     If dtTrans.Rows.Count = 0 Then GoTo ExitProc
     With r
       Dim WeekDef, TimeMinute, iCurrDayWeek As Integer
-      Dim RegHours, OT1Hours, OT2Hours, OT3Hours As Integer
-      Dim RegTotal, OT1Total, OT2Total, OT3Total As Integer
+      Dim OT1Hours, OT2Hours, OT3Hours As Integer
+      Dim RegTotal, OT1Total, OT2Total As Integer
       Dim RegTimeTot As Integer
       Dim StartTime, CurrTransDate, CalcAsStartDate As Date
-      Dim newTransDate As Date
       Dim dRowLast, dRow, dRowNext As DataRow
       Dim TransStr As String
       Dim FirstOTStart As Boolean
@@ -370,7 +369,6 @@ ExitProc:
                 ByVal OT1Hours As Integer, ByVal OT2Hours As Integer, _
                 ByVal OT3Hours As Integer)
 
-    Dim RegValue As Integer
     Dim OT1Value As Integer
     Dim OT2Value As Integer
     Dim OT3Value As Integer
@@ -454,8 +452,6 @@ ExitProc:
       StartTime = rowProfile.Item("timePeriod")
 
       Dim TransStr As String
-
-      Dim FirstTransDate As Date
 
       Dim RegTotal As Integer
       Dim OT1Hours As Integer, OT2Hours As Integer, _
