@@ -104,17 +104,17 @@ Partial Module tpMod
         isBetweenTime = False
         ' Formatting drops the date, so all three values compare as times on the same default
         ' date. ETime keeps its seconds so that 23:59:59 can be detected.
-        CV = Format(CDate(CV), "HH:mm")
-        BTime = Format(CDate(BTime), "HH:mm")
-        ETime = Format(CDate(ETime), "HH:mm:ss")
+        CV = Format(CV, "HH:mm")
+        BTime = Format(BTime, "HH:mm")
+        ETime = Format(ETime, "HH:mm:ss")
         ' An end of 23:59:59 becomes midnight. For example, CV 22:00 then yields 120 minutes
         ' instead of 119.
-        If CDate(ETime) = CDate("23:59:59") Then
+        If ETime = CDate("23:59:59") Then
             ETime = DateAdd(DateInterval.Second, 1, ETime)
         End If
         TAmount = 0
         ' The window cannot wrap past midnight here. CV must lie between BTime and ETime.
-        If DateDiff(DateInterval.Minute, CDate(BTime), CDate(CV)) >= 0 And DateDiff(DateInterval.Minute, CV, ETime) >= 0 Then
+        If DateDiff(DateInterval.Minute, BTime, CV) >= 0 And DateDiff(DateInterval.Minute, CV, ETime) >= 0 Then
             ' Status 1 counts from the punch to the window end, and Status 0 counts from the
             ' window start to the punch. Any other status returns False with TAmount 0.
             If Status = TPStatus.ClockIn Then
@@ -122,7 +122,7 @@ Partial Module tpMod
                 isBetweenTime = True
                 Exit Function
             ElseIf Status = TPStatus.ClockOut Then
-                TAmount = DateDiff(DateInterval.Minute, CDate(BTime), CDate(CV))
+                TAmount = DateDiff(DateInterval.Minute, BTime, CV)
                 isBetweenTime = True
                 Exit Function
             End If
@@ -132,43 +132,43 @@ Partial Module tpMod
         isINandOUTwithinDayPart = False
         ' Only an IN (1) followed by an OUT (0) is considered.
         If PreStatus = TPStatus.ClockIn And CurStatus = TPStatus.ClockOut Then
-            If CDate(PreDate.Date) = CDate(CurDate.Date) Then
+            If PreDate.Date = CurDate.Date Then
                 'beginDate = endDate
 
                 'if 'IN' and 'OUT' on the same day already covered
                 If HolDayPart_F And HolCur_F Then
                     Exit Function
                 End If
-                CurDate = Format(CDate(CurDate), "HH:mm")
-                PreDate = Format(CDate(PreDate), "HH:mm")
-                BTime = Format(CDate(BTime), "HH:mm")
-                ETime = Format(CDate(ETime), "HH:mm")
+                CurDate = Format(CurDate, "HH:mm")
+                PreDate = Format(PreDate, "HH:mm")
+                BTime = Format(BTime, "HH:mm")
+                ETime = Format(ETime, "HH:mm")
                 ' An end of 00:00 means midnight at day end, so it moves a day forward. A window
                 ' of 22:00-00:00 then works.
-                If CDate(ETime) = CDate("00:00") Then
+                If ETime = CDate("00:00") Then
                     ETime = DateAdd(DateInterval.Day, 1, ETime)
                 End If
                 ' The whole IN..OUT span must lie inside the window, and TAmount is that full
                 ' span.
-                If DateDiff(DateInterval.Minute, CDate(PreDate), CDate(BTime)) <= 0 And DateDiff(DateInterval.Minute, CDate(CurDate), ETime) >= 0 Then
-                    TAmount = DateDiff(DateInterval.Minute, CDate(PreDate), CDate(CurDate))
+                If DateDiff(DateInterval.Minute, PreDate, BTime) <= 0 And DateDiff(DateInterval.Minute, CurDate, ETime) >= 0 Then
+                    TAmount = DateDiff(DateInterval.Minute, PreDate, CurDate)
                     isINandOUTwithinDayPart = True
                     Exit Function
                 End If
 
             ElseIf CurDate.ToString("HH:mm") = "00:00" Then
-                If DateDiff(DateInterval.Day, CDate(PreDate.Date), CDate(CurDate.Date)) = 1 Then
+                If DateDiff(DateInterval.Day, PreDate.Date, CurDate.Date) = 1 Then
 
-                    PreDate = Format(CDate(PreDate), "HH:mm")
-                    CurDate = Format(CDate(CurDate), "HH:mm")
-                    CurDate = DateAdd(DateInterval.Day, 1, CDate(CurDate))
-                    BTime = Format(CDate(BTime), "HH:mm")
-                    ETime = Format(CDate(ETime), "HH:mm")
-                    If CDate(ETime) = CDate("00:00") Then
+                    PreDate = Format(PreDate, "HH:mm")
+                    CurDate = Format(CurDate, "HH:mm")
+                    CurDate = DateAdd(DateInterval.Day, 1, CurDate)
+                    BTime = Format(BTime, "HH:mm")
+                    ETime = Format(ETime, "HH:mm")
+                    If ETime = CDate("00:00") Then
                         ETime = DateAdd(DateInterval.Day, 1, ETime)
                     End If
-                    If DateDiff(DateInterval.Minute, CDate(PreDate), CDate(BTime)) <= 0 And DateDiff(DateInterval.Minute, CDate(CurDate), ETime) >= 0 Then
-                        TAmount = DateDiff(DateInterval.Minute, CDate(PreDate), CDate(CurDate))
+                    If DateDiff(DateInterval.Minute, PreDate, BTime) <= 0 And DateDiff(DateInterval.Minute, CurDate, ETime) >= 0 Then
+                        TAmount = DateDiff(DateInterval.Minute, PreDate, CurDate)
                         isINandOUTwithinDayPart = True
                         Exit Function
                     End If
