@@ -74,8 +74,8 @@ Public Class WizNewStationSteps
             Me.lblChk2.Visible = True
         ElseIf Not (Done_F) Then
             'Detects when the New file is moved back into the pc
-            Dim strButton1 As String = Dir(DriveLetter & "V******A.TPI")
-            If strButton1 <> "" Then
+            Dim FileName As String = Dir(DriveLetter & "V******A.TPI")
+            If FileName <> "" Then
                 Done_F = True
                 ' This must run before the labels below, because it fills VetroNew.
                 tpReadStationFile()
@@ -369,41 +369,41 @@ Public Class WizNewStationSteps
         ' Creates a new Vetro clock file that will be transfered located in drivePath
         ' THIS is a one time record that may change based on the clock firmware
         ' Therefore the file is Not dynamical for future changes in the firmware
-        Dim strDisplayName As String
-        Dim strLogicalName As String
+        Dim strCompanyName As String
+        Dim strData As String
         Dim strTemp As String
         Dim strDHCP_F As String
 
         ' Each field is a two-digit tag and colon, then the value padded to 29, then a "+"
         ' separator, giving 32-character records. Only the company name is cut to 29 characters.
-        strLogicalName = "24:" & VetroNew.LogicalName.PadRight(29, " ") & "+"
-        strDisplayName = VetroNew.CompanyName
-        If strDisplayName.Length > 29 Then
-            strDisplayName = strDisplayName.Substring(0, 29)
+        strData = "24:" & VetroNew.LogicalName.PadRight(29, " ") & "+"
+        strCompanyName = VetroNew.CompanyName
+        If strCompanyName.Length > 29 Then
+            strCompanyName = strCompanyName.Substring(0, 29)
         End If
 
-        strLogicalName = strLogicalName & "25:" & strDisplayName.PadRight(29, " ") & "+"
-        strLogicalName = strLogicalName & "27:" & VetroNew.Password.PadRight(29, " ") & "+"
+        strData = strData & "25:" & strCompanyName.PadRight(29, " ") & "+"
+        strData = strData & "27:" & VetroNew.Password.PadRight(29, " ") & "+"
         VetroNew.IPAddress = FormatIPAddress(VetroNew.IPAddress)
-        strLogicalName = strLogicalName & "28:" & VetroNew.IPAddress.PadRight(29, " ") & "+"
+        strData = strData & "28:" & VetroNew.IPAddress.PadRight(29, " ") & "+"
         VetroNew.SubNetMask = FormatIPAddress(VetroNew.SubNetMask)
-        strLogicalName = strLogicalName & "29:" & VetroNew.SubNetMask.PadRight(29, " ") & "+"
+        strData = strData & "29:" & VetroNew.SubNetMask.PadRight(29, " ") & "+"
         If VetroNew.DHCP_F Then
             strDHCP_F = "Y"
-            strLogicalName = strLogicalName & "31:" & strDHCP_F.PadRight(29, " ") & "+"
+            strData = strData & "31:" & strDHCP_F.PadRight(29, " ") & "+"
         Else
             strDHCP_F = "N"
-            strLogicalName = strLogicalName & "31:" & strDHCP_F.PadRight(29, " ") & "+"
+            strData = strData & "31:" & strDHCP_F.PadRight(29, " ") & "+"
 
         End If
         strTemp = " "
-        strLogicalName = strLogicalName & "04:" & strTemp.PadRight(29, " ") & "+"
+        strData = strData & "04:" & strTemp.PadRight(29, " ") & "+"
         strTemp = "Y"
         'reset 99 Station setup complete
 
-        strLogicalName = strLogicalName & "99:" & strTemp.PadRight(29, " ") & "+"
+        strData = strData & "99:" & strTemp.PadRight(29, " ") & "+"
         ' Because the text ends with "+", the last element of Records is an empty string.
-        Me.Records = strLogicalName.Split(New Char() {"+"c})
+        Me.Records = strData.Split(New Char() {"+"c})
     End Sub
     ''' <summary>
     ''' Both buttons only close the form. The caller sees the DialogResult set in the designer: OK
