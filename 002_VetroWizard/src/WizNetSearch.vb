@@ -57,8 +57,6 @@ Public Class WizNetSearch
     End Sub
 
     Public Sub ServerThread()
-        Dim StationAdptr As New dsNetworkTableAdapters.tbl4520TableAdapter
-
         Try
             Do While (KeepRunning)
                 Dim BytesReceived() As Byte = VetroUDP.UDPClient.Receive(VetroUDP.EP)

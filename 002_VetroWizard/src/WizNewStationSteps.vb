@@ -37,7 +37,7 @@ Public Class WizNewStationSteps
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
+    Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
         Me.Close()
     End Sub
 
@@ -191,9 +191,9 @@ Public Class WizNewStationSteps
 
                     If IsDBNull(.Item("UserID")) Then
                         MsgResult = MsgBox("The User ID for employee:" & vbCrLf & vbCrLf & .Item("NameDisplay") & vbCrLf & vbCrLf & "Is invalid!" & vbCrLf & vbCrLf & "Do you want skip this employee and continue?" & vbCrLf & vbCrLf & "If you select 'No' the process will be cancelled.", vbQuestion + vbYesNo)
-                        ' 7 is the No answer. Leaving here leaves V000000.TPS with only the rows
-                        ' already written and no 99:Y line, and the wizard is cancelled.
-                        If MsgResult = 7 Then
+                        ' No leaves V000000.TPS with only the rows already written and no 99:Y
+                        ' line, and the wizard is cancelled.
+                        If MsgResult = MsgBoxResult.No Then
                             F.Close()
                             Me.DialogResult = Windows.Forms.DialogResult.Cancel
                             Exit Sub    ' this cancels the whole process
@@ -229,7 +229,7 @@ Public Class WizNewStationSteps
 
                             If strID.Length <> 16 Then
                                 MsgResult = MsgBox("The iButton Number for employee:" & vbCrLf & vbCrLf & .Item("NameDisplay") & vbCrLf & vbCrLf & "Is invalid!" & vbCrLf & vbCrLf & "Do you want skip this employee and continue?", vbQuestion + vbYesNo)
-                                If MsgResult = 7 Then
+                                If MsgResult = MsgBoxResult.No Then
                                     F.Close()
                                     Me.DialogResult = Windows.Forms.DialogResult.Cancel
                                     Exit Sub    ' this cancels the whole process
@@ -282,24 +282,22 @@ Public Class WizNewStationSteps
         Dim RecID As String
         Dim FileData As String
         Dim Data As String
-        Dim Statn As String
         Dim Lines() As String
         Dim Line As String
         Dim Value As String
         Dim SerialNo As String
-        Dim Ver As String
+        Dim FileName As String
         Dim tableAdapter As New dsNetworkTableAdapters.tbl4520TableAdapter
 
         tableAdapter.Connection.ConnectionString = _
         TPChangeDatabaseDataSource(My.Settings.tpNetworkConnectionString, _
         IO.Path.Combine(TPDataPath.Root, "tpNetwork.mdb"))
 
-        Ver = Dir(DriveLetter & "V******A.TPI", FileAttribute.Normal)
-        FileData = IO.Path.Combine(DriveLetter, Ver)
+        FileName = Dir(DriveLetter & "V******A.TPI", FileAttribute.Normal)
+        FileData = IO.Path.Combine(DriveLetter, FileName)
         Data = tpReadFile(FileData)
         Lines = Data.Split(ControlChars.Cr)
         ' Note: The last line will be the reset "V," command, so it can be ignored
-        Statn = ""
         SerialNo = ""
         ' Stops one short of the last element, which the note above says is the reset line.
         For I As Integer = 0 To Lines.GetUpperBound(0) - 1
@@ -414,22 +412,22 @@ Public Class WizNewStationSteps
     Sub CreateNewStationFile()
         Dim Data As String
         Dim B As String
-        Dim Ver As String
-        Dim ipco As String
+        Dim DHCP_F As String
+        Dim Company As String
 
         ' Each record is "NN:", a 29-character field and a "+" separator. The name, password and
         ' addresses are padded but not cut, whereas the company name is cut to 29.
         Data = "24:" & VetroNew.LogicalName.PadRight(29, " "c) & "+" ' Time clock name
 
-        ipco = VetroNew.CompanyName
+        Company = VetroNew.CompanyName
 
-        If ipco.Length > 29 Then
-            ipco = ipco.Substring(0, 29)
+        If Company.Length > 29 Then
+            Company = Company.Substring(0, 29)
         Else
-            ipco = ipco.PadRight(29, " "c)
+            Company = Company.PadRight(29, " "c)
         End If
 
-        Data = Data & "25:" & ipco & "+"   ' Business code
+        Data = Data & "25:" & Company & "+"   ' Business code
 
         Data = Data & "27:" & VetroNew.Password.PadRight(29, " "c) & "+"   ' Password
 
@@ -443,11 +441,11 @@ Public Class WizNewStationSteps
 
         ' The DHCP flag is written as Y or N.
         If VetroNew.DHCP_F Then
-            Ver = "Y"
-            Data = Data & "31:" & Ver.PadRight(29, " "c) & "+"
+            DHCP_F = "Y"
+            Data = Data & "31:" & DHCP_F.PadRight(29, " "c) & "+"
         Else
-            Ver = "N"
-            Data = Data & "31:" & Ver.PadRight(29, " "c) & "+"
+            DHCP_F = "N"
+            Data = Data & "31:" & DHCP_F.PadRight(29, " "c) & "+"
         End If
 
         B = " "
