@@ -27,7 +27,7 @@ Public Class DiaVetroDataImport
 
     Sub ProcessUSBFiles()
         Dim myFiles() As String
-        Dim xa As tbl4520TableAdapter = New tbl4520TableAdapter()
+        Dim StationAdapt As tbl4520TableAdapter = New tbl4520TableAdapter()
         Dim SerialNumber As String = ""
         Dim MyNoFilesMsg As Boolean
         Dim MyFileImportSuccess As Boolean
@@ -50,7 +50,7 @@ Public Class DiaVetroDataImport
                     ' Clocks are stored under "4520-" plus the serial. An empty name means the
                     ' clock is unknown, so its setup file and its data file are skipped in this
                     ' pass.
-                    MyVetroName = xa.GetNamebySerialNumber("4520-" & SerialNumber)
+                    MyVetroName = StationAdapt.GetNamebySerialNumber("4520-" & SerialNumber)
                     If MyVetroName <> "" Then
                         lblSetupMsg.Visible = True
                         lblImportMsg.Visible = False
@@ -93,7 +93,7 @@ Public Class DiaVetroDataImport
                     Dim MyResponse As Integer = MsgBox("The following Vetro data file exists without a Setup file?" & vbCrLf & vbCrLf & "   " & DriveLetter & "V" & SerialNumber & "A.TPD" & vbCrLf & vbCrLf & " Do you want to import this file anyway?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
                     If MyResponse = vbYes Then
                         ' The punches carry this file's own clock name, not one left from the first pass.
-                        MyVetroName = xa.GetNamebySerialNumber("4520-" & SerialNumber)
+                        MyVetroName = StationAdapt.GetNamebySerialNumber("4520-" & SerialNumber)
                         lblSetupMsg.Visible = False
                         lblImportMsg.Visible = True
                         lblClockName.Text = MyVetroName
@@ -164,8 +164,7 @@ Public Class DiaVetroDataImport
         Dim dsTrans As New dsTransCalc
         Dim MyShiftTable, MyTransactions As DataTable
         Dim MyProfiles As DataTable
-        Dim xa As tbl4520TableAdapter = New tbl4520TableAdapter()
-        Dim tdx As New dsTransCalcTableAdapters.tblTransactionsTableAdapter
+        Dim TransAdapt As New dsTransCalcTableAdapters.tblTransactionsTableAdapter
         Dim ProfAdapt As New dsTransCalcTableAdapters.tblProfileTableAdapter
         Dim ShiftAdapt As New dsTransCalcTableAdapters.tblShiftTableAdapter
         Dim CompanyAdapt As New dsTransCalcTableAdapters.tblCompanyTableAdapter
@@ -206,7 +205,6 @@ Public Class DiaVetroDataImport
 
             tpReadVetroDataFile = True
 
-            xa.Connection.ConnectionString = TPChangeDatabaseDataSource(My.Settings.tpNetworkConnectionString, IO.Path.Combine(TPDataPath.Root, "tpNetwork.mdb"))
             TPVText = tpReadFile(F)
             TPVContents = TPVText.Split(Chr(13))
             ' The file is split on CR only, and each piece goes through Trim_CRLF before it is
@@ -366,7 +364,7 @@ Public Class DiaVetroDataImport
             Next
 
             ' All accepted rows are saved in one batch, after every line has been read.
-            tdx.Update(MyTransactions)
+            TransAdapt.Update(MyTransactions)
 
             ' Recalculation runs only after the save, so it sees the new punches.
             For bx As Integer = 0 To 10000
