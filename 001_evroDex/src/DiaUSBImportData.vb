@@ -16,7 +16,6 @@ Public Class DiaUSBImportData
         ' Ticks keep arriving while ShowDialog runs; this flag stops a second import dialog until
         ' the drive is removed.
         Static blOpenDlg As Boolean = False
-        Dim VetroDt As dsNetwork.tbl4520DataTable = New dsNetwork.tbl4520DataTable
 
         DriveLetter = tpGetVetroDrive()
 

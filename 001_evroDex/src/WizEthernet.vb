@@ -22,7 +22,6 @@ Public Class WizEthernet
         If rbYes.Checked Then
             If rbDHCP.Checked Then
 
-                Dim frmSearch As New WizNetSearch
                 ' The result below is read from the same default instance that was shown.
                 WizNetSearch.ShowDialog()
                 Try
@@ -44,7 +43,6 @@ Public Class WizEthernet
                 End Try
             Else
                 Dim daIP As New dsNetworkTableAdapters.tbl4520TableAdapter
-                Dim frmSearchIP As New WizNetSearch
 
 
                 ' These are set before the duplicate check, so they stay set when the address is
@@ -163,7 +161,6 @@ Public Class WizEthernet
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Dim frmSearch As New WizNetSearch
         WizNetSearch.ShowDialog()
         Try
             If WizNetSearch.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -178,7 +175,6 @@ Public Class WizEthernet
 
     Private Sub btnSearchIP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim daIP As New dsNetworkTableAdapters.tbl4520TableAdapter
-        Dim frmSearchIP As New WizNetSearch
 
 
         AddNewStatic_F = True

@@ -2,7 +2,6 @@ Public Class WizIntro
 
     Private Sub WizIntro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim clsData As New dstpData
         Dim taCompany As New dstpDataTableAdapters.tblCompanyTableAdapter
 
         ' Point the adapter at the configured database before the query below, because the company

@@ -434,7 +434,6 @@ Partial Public Class frmVetroComm
 
     Public Function CheckIfAlreadyRunning(AppRun As Boolean) As Boolean
 
-        Dim proc As ProcessStartInfo = New ProcessStartInfo
         Dim allProcess() As Process
         Dim processesByName() As Process
         Dim i As Integer

@@ -148,7 +148,6 @@ Partial Module tpMod
     ' SUB-ROUTINE ACCURATELY CAN SET NULL FOR EXCESS BREAK TIME BECAUSE OF IGNORE SETTINGS
     Public Function tpInsertExcessBreakTime(ByVal rT As DataRow, ByVal timeToEnter As Integer) As Boolean
         tpInsertExcessBreakTime = True
-        Dim daTrans As New dsTransCalcTableAdapters.tblTransactionsTableAdapter
         ' This local table hides the module-level dtTrans. The new row is added to
         ' dsTransCalc.tblTransactions.
         Dim dtTrans As DataTable = dsTransCalc.tblTransactions

@@ -157,7 +157,6 @@ Partial Module tpMod
 
           Dim PastEndTime, PastRegTimeTot, PastOT1, PastOT2 As Integer
           Dim mmTotTrans As Integer = 0
-          Dim bMonthStart As Boolean = True
 
           ' The first week may have begun in an earlier period, so archived totals from its start
           ' up to the first row are read. PastEndTime receives the archived regular time, the next

@@ -259,7 +259,6 @@ Partial Module tpMod
 #End Region
 #Region "OT Qualified to be moved to 'RegularTime'"
     Public Sub TPInsertNonQualifyingRegTime()
-        Dim DoFirstCalc As Boolean = False
         Dim ctr As Integer
         Dim rowClData As DataRow
         For ctr = 0 To dtTrans.Rows.Count - 1
