@@ -180,7 +180,6 @@ Public Class DiaVetroDataImport
         Dim tmpRounding As Integer
         Dim tmpRoundingMinutes As Integer
         Dim ProcType As Integer
-        Dim ClockName As String
         Dim MyResponse As Integer
         Dim Result As Boolean = False
 
@@ -192,7 +191,6 @@ Public Class DiaVetroDataImport
             Dim TPVText As String
             Dim TPVContents() As String
             Dim TPVLines() As String
-            Dim PrepStr As String
             Dim X As Integer
             Dim TempRow As DataRow
             Dim TempStr As String
@@ -211,8 +209,6 @@ Public Class DiaVetroDataImport
             ' split on commas.
             pbarImport.Maximum = TPVContents.GetUpperBound(0)
             pbarImport.Value = 0
-            ClockName = ""
-            PrepStr = ""
 
             ' The last piece of the CR split is never parsed. For "a" CR "b" CR, Split gives "a",
             ' "b" and an empty string, and only X = 0 and 1 are read.
@@ -397,8 +393,6 @@ Public Class DiaVetroDataImport
         Dim profiletable As DataTable
         Dim tmpFileStr As String
         Dim tmpStr As String
-        Dim tmpIDStr As String
-        Dim tmpIButton As String
         Dim UsrRec As VetroUserRec
         Dim SetupContents() As String
         Dim SetupLines() As String
@@ -409,8 +403,6 @@ Public Class DiaVetroDataImport
         tmpFileStr = tpReadFile(F)
         SetupContents = tmpFileStr.Split(Chr(13))
         pbarImport.Maximum = SetupContents.GetUpperBound(0)
-        tmpIDStr = ""
-        tmpIButton = ""
         For x = 0 To SetupContents.GetUpperBound(0) - 1
             pbarImport.Value = x
             tmpStr = SetupContents(x)

@@ -227,7 +227,7 @@ Public Class WizNewStationSteps
 
     End Sub
     Sub tpReadStationFile()
-        Dim strTag, strPAdr, strMAddr As String
+        Dim strTag, strMAddr As String
         Dim Lines() As String
         Dim intD3 As Integer = 0
 
@@ -244,7 +244,6 @@ Public Class WizNewStationSteps
         ' CREATE A DELIMITED ARRAY OF LINES THAT EXISTS IN THE RECORD
         Lines = strData.Split(New [Char]() {Chr(13)})
 
-        strPAdr = ""
         strMAddr = ""
         Dim tempRecord As String
         For intD3 = 0 To Lines.GetUpperBound(0) - 1

@@ -437,12 +437,8 @@ Partial Public Class frmVetroComm
         Dim allProcess() As Process
         Dim processesByName() As Process
         Dim i As Integer
-        Dim P As Integer
-        Dim processName As String
 
         Try
-
-            processName = System.Diagnostics.Process.GetCurrentProcess.ProcessName
 
             processesByName = Process.GetProcessesByName("evroDex")
 
@@ -451,7 +447,6 @@ Partial Public Class frmVetroComm
                 For i = 0 To allProcess.GetUpperBound(0)
                     ' This program's own process is not another copy.
                     If allProcess(i).ProcessName = "evroDex" AndAlso allProcess(i).Id <> Process.GetCurrentProcess.Id Then
-                        P = allProcess(i).Id
                         If AppRun Then
                             'the application is already running on this computer.
                             MsgBox("The Vetro Data Manager is already running!" & vbCrLf & vbCrLf & "Double click the Vetro Data Manager icon in the Windows task bar.", MsgBoxStyle.Information)
@@ -687,7 +682,6 @@ Partial Public Class frmVetroComm
 
             Dim arrFailedTrans As String()
             Dim str As String
-            Dim strData() As String
 
 
             ' The whole file is read into memory and deleted before replay. The completion message
@@ -698,8 +692,6 @@ Partial Public Class frmVetroComm
             File.Delete(sFileName)
 
             For Each str In arrFailedTrans
-                strData = str.Split(",")
-
                 RecordVetroTransaction(str)
 
             Next

@@ -203,7 +203,7 @@ Partial Module tpMod
         Dim OldClockOutTime As DateTime
         Dim OutTransTime As DateTime = CDate("January 1, 2000")
         Dim PrevTrans As Double
-        Dim TransOut, transOut2 As DataRow
+        Dim transOut2 As DataRow
         Dim TransIn_datetm_F As Boolean = False
         For Index As Integer = 0 To dtTrans.Rows.Count - 1
             transOut2 = dtTrans.Rows(Index)
@@ -230,7 +230,6 @@ Partial Module tpMod
 
                         'If not marked ignore too! 
                         If Not .Item("Ignore") Then
-                            TransOut = transOut2
                             If TransIn_datetm_F Then
                                 OldClockOutTime = .Item("CalcAsTransDate")
                                 OutTransTime = .Item("TransDate")

@@ -58,8 +58,6 @@ Partial Module tpMod
         OTTotal3 = 0
         RegularTotal = 0
         If dtTrans.Rows.Count > 0 Then
-            Dim Ctr2 As Integer
-            Ctr2 = 0
             For Ctr = 0 To dtTrans.Rows.Count - 1
                 ' Category totals count only PlusTime and MinusTime rows. The Blank and
                 ' Exception sentinel amounts are kept out of every sum.
@@ -145,7 +143,6 @@ Partial Module tpMod
         Dim DoFirstCalc As Boolean
         Dim ctr As Integer
         Dim rowClData As DataRow
-        Dim rowClBreak As DataRow
         Dim rowCalc As DataRow
         Dim TodayTotal As Integer
         Dim CalcAsTransType As Integer
@@ -177,7 +174,6 @@ Partial Module tpMod
                         WorkDayStart = CDate(TransDate.Date & " " & StartDay)
                         nDay = DateDiff(DateInterval.Minute, WorkDayStart, TransDate)
                         If nDay < 0 Then WorkDayStart = DateAdd(DateInterval.Day, -1, WorkDayStart)
-                        rowClBreak = dtTrans.Rows(ctr)
                         rowCalc = dtTrans.Rows(ctr)
 
                     End If
@@ -190,7 +186,6 @@ Partial Module tpMod
                         rowCalc.Item("RegularTime") += RegularTimeTmp
                         TodayTotal = 0
                         RegularTimeTmp = 0
-                        rowClBreak = dtTrans.Rows(ctr)
                         rowCalc = dtTrans.Rows(ctr)
                         ' The new start is computed from the current date, not by adding one
                         ' day. A gap of several days still lines up with the right day.
