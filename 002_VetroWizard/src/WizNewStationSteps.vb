@@ -350,9 +350,6 @@ Public Class WizNewStationSteps
     End Sub
 
     Function FormatVetroDate(ByVal S As String) As String
-        Dim D As String
-        D = ""
-
         ' Returns "" for lengths other than 12 or 10, or when the rebuilt text is not a valid
         ' date. The 10-digit form assumes the 2000s.
         Select Case S.Length
